@@ -196,10 +196,10 @@ Public Class CL_BONS
 
         With FORM
             .BONS_Obj_Zt_TagCode.Text = ""
-            .BONS_Obj_Zt_DateA.Text = Date.Now
+            .BONS_Obj_Zt_DateA.Value = Date.Now
             ' A new form proposes six months. Loaded vouchers are displayed with 13 months from
             ' creation.
-            .BONS_Obj_Zt_DateE.Text = Date.Now.AddMonths(6)
+            .BONS_Obj_Zt_DateE.Value = Date.Now.AddMonths(6)
             .Obj_Liste_Informations.Items.Clear()
 
             .BONS_Obj_Opt_Manuel.Checked = True
@@ -411,8 +411,8 @@ Public Class CL_BONS
                     ' day of the next February.
                     Dim date_fin As String = CDate(_bon("date_creation")).AddMonths(13)
 
-                    Me.FORM.BONS_Obj_Zt_DateA.Text = date_debut
-                    Me.FORM.BONS_Obj_Zt_DateE.Text = date_fin
+                    Me.FORM.BONS_Obj_Zt_DateA.Value = date_debut
+                    Me.FORM.BONS_Obj_Zt_DateE.Value = date_fin
 
                     etat = Est_Valide(CDate(date_fin), Me.FORM.BONS_Obj_Utiliser.Checked)
                     Dim nb_Jours_Restants As Integer = Get_Jours_Restants(CDate(date_fin))
@@ -490,9 +490,9 @@ Public Class CL_BONS
         End If
     End Sub
     Public Sub JSON_GET()
-        Dim timer_before_treatment = Timer
+        Dim timer_before_treatment = DateAndTime.Timer
         ' Timer counts seconds since midnight, and 1800 seconds is half an hour.
-        If (Timer_Synchronisation - Timer) < 1800 Then
+        If (Timer_Synchronisation - DateAndTime.Timer) < 1800 Then
             Exit Sub
         End If
 
@@ -500,13 +500,13 @@ Public Class CL_BONS
 
         Try
             '--- RESULTAT
-            Dim timer_get = Timer
+            Dim timer_get = DateAndTime.Timer
             Dim _parametres As New Dictionary(Of String, Object)
             _parametres.Add("CD", "API_CODE_PLACEHOLDER")
             _parametres.Add("Methode", "get")
 
             Dim retour As Object = Fct_Outils.HTTP_Requete_JSON(MOTEUR.serveurUrl & "bons_json.php", _parametres)
-            Debug.Print(">> " & Timer - timer_get)
+            Debug.Print(">> " & DateAndTime.Timer - timer_get)
             ' The list and all counters are reset before the loop. If an exception is raised
             ' inside the loop, the label at 523 reports whatever was counted up to that point.
             LISTE.Clear()
@@ -587,8 +587,8 @@ Public Class CL_BONS
         FORM_MAIN.Obj_Eti_Info.Text = nbBons & " bons enregistrés. " & nbBonsValides & " bons valides, " & nbBonsUtilises & " bons utilisés, " & nbBonsInvalides & " bons périmés, " & nbBonsCachés & " bons cachés."
 
         MOTEUR.Cacher_Chargement("[BONS][LISTE] - Finalisation")
-        Timer_Synchronisation = Timer
-        Debug.Print(Str(Timer - timer_before_treatment))
+        Timer_Synchronisation = DateAndTime.Timer
+        Debug.Print(Str(DateAndTime.Timer - timer_before_treatment))
 
     End Sub
 #End Region
@@ -659,7 +659,7 @@ Public Class CL_BONS
 
         Try
 
-            Dim start_affichage = Timer
+            Dim start_affichage = DateAndTime.Timer
             Dim ListViewListe As New List(Of ListViewItem)
 
             ' If LISTE is empty, the ListView and the status label keep their previous contents.
@@ -722,7 +722,7 @@ Public Class CL_BONS
             End If
 
 
-            Debug.Print("Temps de chargement dans la listview " & Math.Round(Timer - start_affichage, 2) & "s")
+            Debug.Print("Temps de chargement dans la listview " & Math.Round(DateAndTime.Timer - start_affichage, 2) & "s")
 
         Catch ex As Exception
             Fct_Outils.DEBUG_EXTRACT(System.Reflection.MethodInfo.GetCurrentMethod, ex)

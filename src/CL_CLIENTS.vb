@@ -293,8 +293,8 @@ Public Class CL_CLIENTS
             .CLIENTS_Obj_Zt_Prénom.Text = ""
             ' New subscriptions start now and expire six months later, with PLV and active
             ' preselected.
-            .CLIENTS_Obj_Zt_DateA.Text = Date.Now
-            .CLIENTS_Obj_Zt_DateE.Text = Date.Now.AddMonths(6)
+            .CLIENTS_Obj_Zt_DateA.Value = Date.Now
+            .CLIENTS_Obj_Zt_DateE.Value = Date.Now.AddMonths(6)
             .Obj_Zt_Commentaire.Text = ""
             .Obj_Liste_Commentaire.Items.Clear()
             .CLIENTS_Obj_Opt_PLV.Checked = True
@@ -401,7 +401,7 @@ Public Class CL_CLIENTS
     Public Sub Recuperer_Liste_Tous_Les_Clients()
         'de tous les clients dans ce périmétre
 
-        If Timer_Synchronisation - Timer < 1800 Then Exit Sub
+        If Timer_Synchronisation - DateAndTime.Timer < 1800 Then Exit Sub
 
         nb_Clients_Caches = 0
 
@@ -441,7 +441,7 @@ Public Class CL_CLIENTS
         End Try
         ' This is set after the Try block, so the time is stamped even when the fetch or the
         ' parsing failed partway. Clients read before the failure stay in LISTE.
-        Timer_Synchronisation = Timer
+        Timer_Synchronisation = DateAndTime.Timer
 
     End Sub
 
@@ -492,8 +492,8 @@ Public Class CL_CLIENTS
                     ' The time of day is dropped, so the count runs from today's midnight. An
                     ' expiry dated today gives 0 and is still valid; yesterday gives -1 and is
                     ' expired.
-                    Dim NbJoursAvantExpiration As Long = DateDiff(DateInterval.Day, CDate(Date.Now.ToShortDateString), _client.date_expiration)
-                    Dim NbJoursAbonnés As Long = DateDiff(DateInterval.Day, _client.date_creation, Date.Now)
+                    Dim NbJoursAvantExpiration As Long = DateDiff(DateInterval.Day, CDate(Date.Now.ToShortDateString), CDate(_client.date_expiration))
+                    Dim NbJoursAbonnés As Long = DateDiff(DateInterval.Day, CDate(_client.date_creation), Date.Now)
                     ' The third argument is whether the type is PLV, which skips both date checks.
                     ' The fourth is true unless systeme contains "INACTIF". The fifth is true only
                     ' when a default label was built above.
@@ -748,8 +748,8 @@ Public Class CL_CLIENTS
                         .CLIENTS_Obj_Eti_Identité.Visible = True
                         .Obj_Eti_Etat_Abonnement_Date.Visible = True
 
-                        .CLIENTS_Obj_Zt_DateA.Text = DATE_ABO
-                        .CLIENTS_Obj_Zt_DateE.Text = DATE_EXP
+                        .CLIENTS_Obj_Zt_DateA.Value = DATE_ABO
+                        .CLIENTS_Obj_Zt_DateE.Value = DATE_EXP
 
                         Dim type_plv As Boolean = .CLIENTS_Obj_Opt_PLV.Checked
                         Dim client_actif As Boolean = .CLIENTS_Obj_Actif.Checked

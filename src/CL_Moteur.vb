@@ -5,7 +5,7 @@ Imports Newtonsoft.Json.Linq
 ''' </summary>
 Public Class CL_Moteur
 
-    Property serveurUrl As String = "https://gestion-site.example/fr/logiciel/"
+    Property serveurUrl As String = My.Settings.serveurUrl
     Property formulairePret As Boolean = False
     Property start As Boolean = True
     Public nom_du_site As String = ""

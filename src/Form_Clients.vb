@@ -184,7 +184,7 @@ Partial Public Class Form_Clients
         CLIENTS_Obj_Defaut_Paiement.Visible = CLIENTS_Obj_Opt_PLV.Checked
 
         ' --- On calcule la date d'expiration automatiquement pour 6 mois
-        CLIENTS_Obj_Zt_DateE.Text = CLIENTS_Obj_Zt_DateA.Value.AddMonths(6)
+        CLIENTS_Obj_Zt_DateE.Value = CLIENTS_Obj_Zt_DateA.Value.AddMonths(6)
 
         ' --- Recalcule le controle de validite (pour la signalétique)
         MOTEUR.CLIENTS.Controle_Validite(False)
@@ -200,7 +200,7 @@ Partial Public Class Form_Clients
         CLIENTS_Obj_Defaut_Paiement.Visible = CLIENTS_Obj_Opt_PLV.Checked
 
         ' --- On calcule la date d'expiration automatiquement pour 12 mois
-        CLIENTS_Obj_Zt_DateE.Text = CLIENTS_Obj_Zt_DateA.Value.AddMonths(13)
+        CLIENTS_Obj_Zt_DateE.Value = CLIENTS_Obj_Zt_DateA.Value.AddMonths(13)
 
         ' --- Recalcule le controle de validite (pour la signalétique)
         MOTEUR.CLIENTS.Controle_Validite(False)
@@ -263,7 +263,7 @@ Partial Public Class Form_Clients
 
         ' --- On calcule la date d'expiration automatiquement
         ' ---        Date d'expiration = 31 decembre de l'annee en cours
-        CLIENTS_Obj_Zt_DateE.Text = CDate("01/01/" & Now().Year + 1).AddDays(-1)
+        CLIENTS_Obj_Zt_DateE.Value = CDate("01/01/" & Now().Year + 1).AddDays(-1)
 
         ' --- Recalcule le controle de validite (pour la signalétique)
         MOTEUR.CLIENTS.Controle_Validite(False)
