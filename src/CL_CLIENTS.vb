@@ -404,6 +404,7 @@ Public Class CL_CLIENTS
         If Timer_Synchronisation - DateAndTime.Timer < 1800 Then Exit Sub
 
         nb_Clients_Caches = 0
+        LISTE.Clear()
 
         Try
             Dim datas As New Dictionary(Of String, Object)

@@ -159,6 +159,7 @@ Public Class Cl_Corps
                 If results("RESULTAT")("nb") = 1 Then
                     ' From here idSoin points at the server id returned for the new row.
                     idSoin = results("RESULTAT")("index")
+                    LISTE_FICHES(idSoin) = LISTE_FICHES(0)
 
                     MsgBox("Le soin a bien été ajouté. #" & idSoin, vbInformation + vbOKOnly, "Renrerio")
                     ' Written as a plain number; JSON_Prepare parses it back for a later update.

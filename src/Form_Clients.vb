@@ -140,9 +140,9 @@ Partial Public Class Form_Clients
     ''' a new code.
     ''' </summary>
     Private Sub Obj_Zt_Code_TextChanged(sender As Object, e As EventArgs) Handles CLIENTS_Obj_Zt_Code.TextChanged
-        ' While MOTEUR.start is False the handlers below exit at once, so fields can be filled
+        ' While MOTEUR.formulairePret is False the handlers below exit at once, so fields can be filled
         ' from code without clearing the result or re-running Controle_Validite.
-        If MOTEUR.start = False Then Exit Sub
+        If MOTEUR.formulairePret = False Then Exit Sub
 
         ' --- On efface l'information en cours sur la validite des abonnements
 
@@ -157,7 +157,7 @@ Partial Public Class Form_Clients
     ''' </summary>
     Private Sub Obj_Opt_PNF_CheckedChanged(sender As Object, e As EventArgs) Handles CLIENTS_Obj_Opt_ANT12.CheckedChanged
         ' --- Mise a jour des champs
-        If MOTEUR.start = False Then Exit Sub
+        If MOTEUR.formulairePret = False Then Exit Sub
 
         ' PLV has no handler of its own. Selecting it clears the other option, whose handler runs
         ' these lines, so they test PLV.Checked rather than the sender.
@@ -176,7 +176,7 @@ Partial Public Class Form_Clients
     ''' </summary>
     Private Sub Obj_Opt_ANF_CheckedChanged(sender As Object, e As EventArgs) Handles CLIENTS_Obj_Opt_ANT6.CheckedChanged
         ' --- Mise a jour des champs
-        If MOTEUR.start = False Then Exit Sub
+        If MOTEUR.formulairePret = False Then Exit Sub
 
         CLIENTS_Obj_Zt_DateE.Visible = Not CLIENTS_Obj_Opt_PLV.Checked
         CLIENTS_Obj_Eti_DateE.Visible = Not CLIENTS_Obj_Opt_PLV.Checked
@@ -192,7 +192,7 @@ Partial Public Class Form_Clients
 
     Private Sub CLIENTS_Obj_Opt_ANT12_CheckedChanged(sender As Object, e As EventArgs) Handles CLIENTS_Obj_Opt_ANT12.CheckedChanged
         ' --- Mise a jour des champs
-        If MOTEUR.start = False Then Exit Sub
+        If MOTEUR.formulairePret = False Then Exit Sub
 
         CLIENTS_Obj_Zt_DateE.Visible = Not CLIENTS_Obj_Opt_PLV.Checked
         CLIENTS_Obj_Eti_DateE.Visible = Not CLIENTS_Obj_Opt_PLV.Checked
@@ -208,7 +208,7 @@ Partial Public Class Form_Clients
 
     Private Sub Obj_Zt_DateA_ValueChanged(sender As Object, e As EventArgs) Handles CLIENTS_Obj_Zt_DateA.ValueChanged
         ' --- Mise a jour des champs
-        If MOTEUR.start = False Then Exit Sub
+        If MOTEUR.formulairePret = False Then Exit Sub
 
         ' --- On calcule la date d'expiration automatiquement pour 12 mois
         If CLIENTS_Obj_Opt_ANT12.Checked Then
@@ -241,7 +241,7 @@ Partial Public Class Form_Clients
     End Sub
 
     Private Sub Obj_Defaut_Paiement_CheckedChanged(sender As Object, e As EventArgs) Handles CLIENTS_Obj_Defaut_Paiement.CheckedChanged
-        If MOTEUR.start = False Then Exit Sub
+        If MOTEUR.formulairePret = False Then Exit Sub
 
         ' --- Recalcule le controle de validite (pour la signalétique)
         MOTEUR.CLIENTS.Controle_Validite(False)
@@ -254,7 +254,7 @@ Partial Public Class Form_Clients
     ''' </summary>
     Private Sub Obj_Opt_PART_CheckedChanged(sender As Object, e As EventArgs) Handles CLIENTS_Obj_Opt_PART.CheckedChanged
         ' --- Mise a jour des champs
-        If MOTEUR.start = False Then Exit Sub
+        If MOTEUR.formulairePret = False Then Exit Sub
 
         CLIENTS_Obj_Zt_DateE.Visible = Not CLIENTS_Obj_Opt_PLV.Checked
         CLIENTS_Obj_Eti_DateE.Visible = Not CLIENTS_Obj_Opt_PLV.Checked
