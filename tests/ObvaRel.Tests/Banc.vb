@@ -2,6 +2,7 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports System.Reflection
 Imports System.Threading
+Imports Newtonsoft.Json.Linq
 Imports ObvaRel
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -23,6 +24,8 @@ Public Class Banc
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>The answer given to a Yes/No/Cancel message box.</summary>
     Public Reponse As MsgBoxResult = MsgBoxResult.Yes
+    ''' <summary>The view, the clients frame, the tag field and the loading panel once started.</summary>
+    Public Etat_Au_Demarrage As String
     Private ReadOnly dialogues As New Dictionary(Of Type, Action(Of Form))
 
     Public ReadOnly Property MOTEUR As CL_Moteur
@@ -67,6 +70,8 @@ Public Class Banc
                                                              MOTEUR.Montrer_Chargement("")
                                                              MOTEUR.Cacher_Chargement("")
                                                              MOTEUR.formulairePret = True
+                                                             Etat_Au_Demarrage = String.Join(";", MOTEUR.Mode_Selection, MOTEUR.CLIENTS.FORM.Obj_Cadre_Clients.Visible,
+                                                                                             MOTEUR.CLIENTS.FORM.CLIENTS_Obj_Zt_TagCode.Text, FORM.Obj_Panneau_Chargement.Visible)
                                                              pret.Set()
                                                          End Sub
                                   Application.Run(FORM)
@@ -132,6 +137,23 @@ Public Class Banc
     Public Function Erreurs() As List(Of String)
         Return Messages.Where(Function(m) m.StartsWith("L'application a rencontré une erreur inattendue.")).ToList()
     End Function
+
+    ''' <summary>
+    ''' Puts rows in the stand-in, as earlier inserts would have.
+    ''' </summary>
+    Public Sub Client(id As String, debut As Date, fin As Date, systeme As String, Optional nom As String = "")
+        Serveur.Clients.Add(JObject.FromObject(New With {.id = id, .nom = nom, .prenom = "", .adresse = "", .telephone = "", .date_creation = debut.ToString("dd/MM/yyyy"),
+                                                         .date_expiration = fin.ToString("dd/MM/yyyy"), .systeme = systeme, .defaut_paiement = 0}))
+    End Sub
+
+    Public Sub Bon(id As String, achat As Date, utilise As Integer)
+        Serveur.Bons.Add(JObject.FromObject(New With {.id = id, .date_creation = achat.ToString("dd/MM/yyyy"), .utiliser = utilise, .source = 1, .ddc = "", .description = "", .sujet = "", .etat = 1}))
+    End Sub
+
+    Public Sub Commentaire(id_categorie As String, description As String)
+        Serveur.Commentaires.Insert(0, JObject.FromObject(New With {.id_commentaire = 1000 + Serveur.Commentaires.Count, .id_categorie = id_categorie, .categorie = 0, .source = 0,
+                                                                    .date_creation = "01/12/2026 10:00:00", .description = description, .ip = "127.0.0.1", .etat = 1}))
+    End Sub
 
     Public Shared Function Champ(objet As Object, nom As String) As Object
         Return objet.GetType().GetField(nom, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(objet)
