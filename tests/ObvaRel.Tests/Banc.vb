@@ -27,6 +27,9 @@ Public Class Banc
     ''' <summary>The view, the clients frame, the tag field and the loading panel once started.</summary>
     Public Etat_Au_Demarrage As String
     Private ReadOnly dialogues As New Dictionary(Of Type, Action(Of Form))
+    Private ReadOnly vus As New HashSet(Of Form)
+    ' Held here so that the collector leaves it running.
+    Private minuterie As Windows.Forms.Timer
 
     Public ReadOnly Property MOTEUR As CL_Moteur
         Get
@@ -58,7 +61,7 @@ Public Class Banc
                                   FORM = New FormMain()
                                   Dim shown As MethodInfo = GetType(FormMain).GetMethod("FormMain_Shown", BindingFlags.Instance Or BindingFlags.NonPublic)
                                   GetType(Form).GetEvent("Shown").RemoveEventHandler(FORM, [Delegate].CreateDelegate(GetType(EventHandler), FORM, shown))
-                                  Dim minuterie As New Windows.Forms.Timer With {.Interval = 50}
+                                  minuterie = New Windows.Forms.Timer With {.Interval = 50}
                                   AddHandler minuterie.Tick, AddressOf Surveiller
                                   minuterie.Start()
                                   AddHandler FORM.Shown, Sub()
@@ -88,9 +91,20 @@ Public Class Banc
                 Messages.Add(CStr(Champ(f, "msgbox_text")))
                 f.DialogResult = If(Champ(f, "msgbox_buttons").ToString() = "OK", DialogResult.OK, CType(Reponse, DialogResult))
             ElseIf f.Visible AndAlso dialogues.ContainsKey(f.GetType()) Then
+                ' Handed over on the tick after the one that first sees it, once its Shown has run.
+                If vus.Add(f) Then Continue For
                 Dim action As Action(Of Form) = dialogues(f.GetType())
                 dialogues.Remove(f.GetType())
-                action(f)
+                ' Posted rather than run here: a message box that it opens is then closed by the
+                ' next ticks, which do not come while this one runs.
+                f.BeginInvoke(New MethodInvoker(Sub()
+                                                    Try
+                                                        action(f)
+                                                    Catch ex As Exception
+                                                        Messages.Add("Dialogue : " & ex.ToString())
+                                                        f.Close()
+                                                    End Try
+                                                End Sub))
             End If
         Next
     End Sub
@@ -100,14 +114,19 @@ Public Class Banc
     ''' exception back to the test.
     ''' </summary>
     Public Sub Ui(action As Action)
+        If Not FORM.InvokeRequired Then
+            action()
+            Return
+        End If
         Dim erreur As Exception = Nothing
-        FORM.Invoke(New MethodInvoker(Sub()
-                                          Try
-                                              action()
-                                          Catch ex As Exception
-                                              erreur = ex
-                                          End Try
-                                      End Sub))
+        Dim fin As IAsyncResult = FORM.BeginInvoke(New MethodInvoker(Sub()
+                                                                         Try
+                                                                             action()
+                                                                         Catch ex As Exception
+                                                                             erreur = ex
+                                                                         End Try
+                                                                     End Sub))
+        If Not fin.AsyncWaitHandle.WaitOne(60000) Then Throw New TimeoutException("Toujours sur le fil de l'interface : " & String.Join(" | ", Messages))
         If erreur IsNot Nothing Then Throw New InvalidOperationException(erreur.ToString(), erreur)
     End Sub
 

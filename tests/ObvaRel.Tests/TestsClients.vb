@@ -172,7 +172,7 @@ Public Class TestsClients
         Assert.Contains("BSAB1202", tags(f.Obj_Liste_Clients_Inactifs))
         Assert.DoesNotContain("BSAB1203", tags(f.Obj_Liste_Clients_Actifs).Concat(tags(f.Obj_Liste_Clients_Inactifs)))
         Dim valides = f.Obj_Liste_Clients_Actifs.Items.Count, expires = f.Obj_Liste_Clients_Inactifs.Items.Count
-        Dim caches = b.Serveur.Commentaires.Where(Function(c) c("description").ToString() = "!SUPP!").Select(Function(c) c("id_categorie").ToString()).Distinct().Count()
+        Dim caches = b.Serveur.Clients.Where(Function(c) b.Serveur.Commentaires.Any(Function(m) m("id_categorie").ToString() = c("id").ToString() And m("description").ToString() = "!SUPP!")).Count()
         Assert.Equal((valides + expires) & " clients enregistrés. " & valides & " abonnements valides, " & expires & " abonnements expirés, " & caches & " abonnements cachés.", b.FORM.Obj_Eti_Info.Text)
 
         b.Appeler(f, "Obj_Liste_Actifs_ColumnClick", f.Obj_Liste_Clients_Actifs, New ColumnClickEventArgs(1))
