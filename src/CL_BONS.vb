@@ -114,8 +114,8 @@ Public Class CL_BONS
 
     End Sub
     Public Function Get_Jours_Restants(ByVal _date_expiration As DateTime) As Integer
-        ' DateDiff with DateInterval.Day counts day boundaries crossed. An expiry two days ahead
-        ' gives 2, and a past expiry gives a negative number.
+        ' DateDiff with DateInterval.Day counts the whole days between now and the expiry. An
+        ' expiry two days ahead gives 2, and a past expiry gives a negative number.
         Dim jour As Long = DateDiff(DateInterval.Day, Date.Now, _date_expiration)
 
         Return CInt(jour)
@@ -123,7 +123,7 @@ Public Class CL_BONS
     End Function
     ''' <summary>
     ''' A used voucher reports Utilise even if it has also passed its expiry. Otherwise zero or
-    ''' fewer days left counts as Perime, so a voucher expiring today is already expired.
+    ''' fewer whole days left counts as Perime, so a voucher expiring within a day is already expired.
     ''' </summary>
     Public Function Est_Valide(_date_expiration As DateTime, ByVal _utiliser As Boolean) As ENUM_Etat_Bon
         Dim nb_J_R As Long = Get_Jours_Restants(_date_expiration)

@@ -129,6 +129,8 @@ Public Class TestsBons
         ' The state list ticks its criterion; the tab click filters and shows again.
         b.Ui(Sub()
                  f.obj_opt_bon_find_tag.Checked = False
+                 f.Obj_Liste_Etat.SelectedIndex = 0
+                 f.obj_opt_bon_find_etat.Checked = False
                  f.Obj_Liste_Etat.SelectedIndex = 2
              End Sub)
         b.Appeler(f, "BONS_TabControl1_Click", f.BONS_Obj_Onglets, EventArgs.Empty)
