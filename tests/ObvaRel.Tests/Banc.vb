@@ -58,6 +58,8 @@ Public Class Banc
 
         Dim pret As New ManualResetEventSlim()
         Dim fil As New Thread(Sub()
+                                  ' An exception left to the message loop is kept, not shown in a dialog that waits.
+                                  AddHandler Application.ThreadException, Sub(s, e) Messages.Add("L'application a rencontré une erreur inattendue. " & e.Exception.ToString())
                                   FORM = New FormMain()
                                   Dim shown As MethodInfo = GetType(FormMain).GetMethod("FormMain_Shown", BindingFlags.Instance Or BindingFlags.NonPublic)
                                   GetType(Form).GetEvent("Shown").RemoveEventHandler(FORM, [Delegate].CreateDelegate(GetType(EventHandler), FORM, shown))
@@ -126,7 +128,7 @@ Public Class Banc
                                                                              erreur = ex
                                                                          End Try
                                                                      End Sub))
-        If Not fin.AsyncWaitHandle.WaitOne(60000) Then Throw New TimeoutException("Toujours sur le fil de l'interface : " & String.Join(" | ", Messages))
+        If Not fin.AsyncWaitHandle.WaitOne(30000) Then Throw New TimeoutException("Toujours sur le fil de l'interface : " & String.Join(" | ", Messages))
         If erreur IsNot Nothing Then Throw New InvalidOperationException(erreur.ToString(), erreur)
     End Sub
 

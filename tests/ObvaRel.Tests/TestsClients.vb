@@ -123,6 +123,14 @@ Public Class TestsClients
                  f.CLIENTS_Obj_Opt_ANT6.Checked = True
              End Sub)
         Assert.Equal(achat.AddMonths(6), f.CLIENTS_Obj_Zt_DateE.Value.Date)
+        ' While the form loads (formulairePret False) the handlers stay inactive.
+        b.Ui(Sub()
+                 b.MOTEUR.formulairePret = False
+                 f.CLIENTS_Obj_Opt_ANT12.Checked = True
+                 b.MOTEUR.formulairePret = True
+             End Sub)
+        Assert.Equal(achat.AddMonths(6), f.CLIENTS_Obj_Zt_DateE.Value.Date)
+        b.Ui(Sub() f.CLIENTS_Obj_Opt_ANT6.Checked = True)
         ' A new start date moves the expiry with it.
         b.Ui(Sub() f.CLIENTS_Obj_Zt_DateA.Value = achat.AddDays(1))
         Assert.Equal(achat.AddDays(1).AddMonths(6), f.CLIENTS_Obj_Zt_DateE.Value.Date)
