@@ -54,6 +54,10 @@ Public Class Cl_Corps
             .Obj_Coche_Soins_PRES.Checked = False
             .Obj_Option_Forfait.Checked = False
             .Obj_Option_Seance.Checked = False
+            .Obj_Coche_Paiement_CB.Checked = False
+            .Obj_Coche_Paiement_ESP.Checked = False
+            .Obj_Coche_Paiement_CHE.Checked = False
+            .Obj_Coche_Paiement_CHE3.Checked = False
             .Obj_Zt_NbSeances.Text = "0"
             .Obj_Zt_Programme.Text = ""
             .Obj_Zt_Commentaire.Text = ""
@@ -505,6 +509,7 @@ Public Class Cl_Corps
 
                 form_ajout.SeanceEnQuestion = partie_entier
                 form_ajout.ShowDialog()
+                If form_ajout.modification Then FORM.Modification_Donnes()
             Else
                 _select.Graph.Zone_Id = idImage
                 _select.Graph.X = x
@@ -593,7 +598,7 @@ Public Class Cl_Corps
 
                 .Obj_Coche_Paiement_CB.Checked = LISTE_FICHES(Me.idSoin).Paiement.Contains("CB")
                 .Obj_Coche_Paiement_ESP.Checked = LISTE_FICHES(Me.idSoin).Paiement.Contains("ESP")
-                .Obj_Coche_Paiement_CHE.Checked = LISTE_FICHES(Me.idSoin).Paiement.Contains("CHE")
+                .Obj_Coche_Paiement_CHE.Checked = Split(LISTE_FICHES(Me.idSoin).Paiement, ",").Contains("CHE")
                 .Obj_Coche_Paiement_CHE3.Checked = LISTE_FICHES(Me.idSoin).Paiement.Contains("CHEx3")
 
                 ' Needs at least a method label plus two dates before reading the last two items

@@ -89,7 +89,8 @@ Public Class Form_Ajout_Produit
             .Produit = Trim(Obj_Zt_Produit.Text)
             .Operateur = Trim(Obj_Zt_Operateur.Text)
             ' For an addition, Count + 1 continues the numbering. Example: 3 products give Id 4.
-            .Id = MOTEUR.CORPS.LISTE_FICHES(idSoin).PRODUITS.Count + 1
+            ' An edited product keeps its Id.
+            .Id = If(modeAjout, MOTEUR.CORPS.LISTE_FICHES(idSoin).PRODUITS.Count + 1, idProduit)
             ' Names are stored trimmed, and Contains matches exactly, so a name differing only in
             ' case is added again.
             If Not MOTEUR.CORPS.LISTE_OPERATEURS.Contains(.Operateur) Then

@@ -36,8 +36,10 @@ Partial Public Class Form_Bons
 
         Dim RET As String = ""
 
+        ' The scanned code is looked up first, so the update carries that voucher's id and date.
         ' The beep and message happen only when auto-validation returns True. The lookup below
         ' runs either way.
+        Call MOTEUR.BONS.JSON_GET_ID(BONS_Obj_Zt_Code.Text, True, True)
         If MOTEUR.BONS.JSON_AUTO_VALIDATION() Then
 
             Beep()

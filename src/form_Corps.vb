@@ -210,7 +210,7 @@ Public Class Form_Corps
     ''' itself, or "SOINS" / "PAIEMENT" for a group. LISTE_FICHES must already hold an entry at
     ''' idSoin, including for a file not yet saved.
     ''' </summary>
-    Private Sub Modification_Donnes(Optional ByRef obj As Object = Nothing)
+    Public Sub Modification_Donnes(Optional ByRef obj As Object = Nothing)
 
         If MOTEUR Is Nothing Then Exit Sub
         If MOTEUR.CORPS Is Nothing Then Exit Sub
@@ -342,6 +342,7 @@ Public Class Form_Corps
             f.Obj_Img_Corps_Select.Tag = seanceAmodifier.Graph.Zone_Id
             f.SeanceEnQuestion = seanceAmodifier
             f.ShowDialog()
+            If f.modification Then Modification_Donnes()
         End If
 
      
@@ -356,6 +357,7 @@ Public Class Form_Corps
         ' False.
         Dim f As New Form_Ajout_Produit(MOTEUR, -1, True)
         f.ShowDialog()
+        If f.modification Then Modification_Donnes()
     End Sub
 
     Private Sub Obj_Liste_Produits_DoubleClick(sender As Object, e As EventArgs) Handles Obj_Liste_Produits.DoubleClick
@@ -366,6 +368,7 @@ Public Class Form_Corps
         Dim idProduit As Integer = CInt(Obj_Liste_Produits.SelectedItems(0).Tag)
         Dim f As New Form_Ajout_Produit(MOTEUR, idProduit, False)
         f.ShowDialog()
+        If f.modification Then Modification_Donnes()
 
      
     End Sub

@@ -36,14 +36,13 @@ Public Class TestsBons
         b.Appeler(f, "Obj_Zt_Code_KeyDown", f.BONS_Obj_Zt_Code, New KeyEventArgs(Keys.Enter))
         Assert.Equal("Bon Utilisé", f.BONS_Obj_Eti_Etat_Abonnement.Text)
         Assert.Equal(0, f.BONS_Obj_Onglets.SelectedIndex)
-        Scanner(b, "BON1703")
-        Assert.Equal("Bon Périmé", f.BONS_Obj_Eti_Etat_Abonnement.Text)
         Scanner(b, "BON1799")
         Assert.Equal("Aucun Bon", f.BONS_Obj_Eti_Etat_Abonnement.Text)
         Assert.Equal("BON1799", f.BONS_Obj_Zt_TagCode.Text)
+        Scanner(b, "BON1703")
+        Assert.Equal("Bon Périmé", f.BONS_Obj_Eti_Etat_Abonnement.Text)
 
-        ' With Auto-Valider, the voucher on the form is marked used.
-        Scanner(b, "BON1701")
+        ' With Auto-Valider, the scanned voucher is marked used on the first scan, not the one shown.
         b.Ui(Sub() f.Obj_Autovalidation.Checked = True)
         Scanner(b, "BON1701")
         b.Ui(Sub() f.Obj_Autovalidation.Checked = False)
@@ -51,6 +50,8 @@ Public Class TestsBons
         Dim ligne = b.Serveur.Bons.Single(Function(l) l("id").ToString() = "BON1701")
         Assert.Equal("1", ligne("utiliser").ToString())
         Assert.NotEqual("", ligne("ddc").ToString())
+        Assert.Equal(achat.ToString("dd/MM/yyyy"), ligne("date_creation").ToString())
+        Assert.Equal("0", b.Serveur.Bons.Single(Function(l) l("id").ToString() = "BON1703")("utiliser").ToString())
         Assert.Empty(b.Erreurs())
     End Sub
 

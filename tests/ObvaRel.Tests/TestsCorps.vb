@@ -25,6 +25,23 @@ Public Class TestsCorps
         b.Appeler(formulaire, nom & "_MouseDown", image, e)
     End Sub
 
+    ''' <summary>
+    ''' Opens a saved sheet as after a start: "Nouveau Soin" (save button "&Ajouter", disabled),
+    ''' Chercher, then a double-click on its row.
+    ''' </summary>
+    Private Shared Sub Ouvrir(b As Banc, nom As String)
+        Dim f = b.MOTEUR.CORPS.FORM
+        Dim id = Fiche(b, nom)("id").ToString()
+        b.Ui(Sub()
+                 b.FORM.BONS_Obj_Icone_AjouterCorps.PerformClick()
+                 f.Obj_Onglets_Corps.SelectedIndex = 0
+                 f.Obj_Zt_Chercher.Text = ""
+                 f.Obj_Bt_Chercher.PerformClick()
+                 f.Obj_Liste_Corps.Items.Cast(Of ListViewItem).Single(Function(l) l.Text = id).Selected = True
+             End Sub)
+        b.Appeler(f, "Obj_Liste_Corps_DoubleClick", f.Obj_Liste_Corps, EventArgs.Empty)
+    End Sub
+
     Private Shared Function Fiche(b As Banc, nom As String) As JObject
         Return b.Serveur.Corps.Single(Function(c) c("nom_prenom").ToString() = nom)
     End Function
@@ -109,6 +126,12 @@ Public Class TestsCorps
         Assert.Equal("Le soin a bien été mis a jour.", b.Messages.Last())
         Assert.Equal("Fermeté", Fiche(b, "NOUVELLE Fiche")("programme").ToString())
         Assert.False(b.FORM.Obj_Panneau_Chargement.Visible)
+
+        ' Reopened, CHEx3 does not tick CHE; a new sheet then starts with no payment ticked.
+        Ouvrir(b, "NOUVELLE Fiche")
+        Assert.True(f.Obj_Coche_Paiement_CB.Checked And f.Obj_Coche_Paiement_CHE3.Checked And Not f.Obj_Coche_Paiement_CHE.Checked)
+        b.Ui(Sub() b.FORM.BONS_Obj_Icone_AjouterCorps.PerformClick())
+        Assert.False(f.Obj_Coche_Paiement_CB.Checked Or f.Obj_Coche_Paiement_CHE3.Checked)
         Assert.Empty(b.Erreurs())
     End Sub
 
@@ -161,6 +184,27 @@ Public Class TestsCorps
 
         b.Ui(Sub() f.Obj_Bt_Modifier.PerformClick())
         Assert.Equal("Sophie|**|01/12/2026 10:00:00|**|45 kHz|**|Ventre et hanches|**|1," & seance.Graph.X & "," & seance.Graph.Y, Fiche(b, "SEANCES Fiche")("donnees_seances").ToString())
+
+        ' On the saved sheet, reopened, a new session and an edited one each enable the save.
+        Ouvrir(b, "SEANCES Fiche")
+        b.Au_Dialogue(Of Form_Ajout_Soins)(Sub(d)
+                                               d.Obj_Zt_Operateur.Text = "Léa"
+                                               d.Obj_Bt_Valider.PerformClick()
+                                           End Sub)
+        Cliquer(b, f, f.Obj_Img_Corps2, 60, 90)
+        Assert.Equal("&Enregistrer", f.Obj_Bt_Modifier.Text)
+        b.Ui(Sub() f.Obj_Bt_Modifier.PerformClick())
+        Assert.Contains("|*|Léa|**|", Fiche(b, "SEANCES Fiche")("donnees_seances").ToString())
+        Ouvrir(b, "SEANCES Fiche")
+        b.Au_Dialogue(Of Form_Ajout_Soins)(Sub(d)
+                                               d.Obj_Zt_Commentaire.Text = "Dos"
+                                               d.Obj_Bt_Valider.PerformClick()
+                                           End Sub)
+        b.Ui(Sub() f.Obj_Liste_Seances.Items(1).Selected = True)
+        b.Appeler(f, "Obj_Liste_Seances_DoubleClick", f.Obj_Liste_Seances, EventArgs.Empty)
+        b.Ui(Sub() f.Obj_Bt_Modifier.PerformClick())
+        Ouvrir(b, "SEANCES Fiche")
+        Assert.Equal({"Léa", "Dos"}, {f.Obj_Liste_Seances.Items(1).SubItems(1).Text, f.Obj_Liste_Seances.Items(1).SubItems(4).Text})
         Assert.Empty(b.Erreurs())
     End Sub
 
@@ -176,7 +220,16 @@ Public Class TestsCorps
                                              End Sub)
         b.Ui(Sub() f.Obj_Bt_Ajouter_Produits.PerformClick())
         Assert.Equal({"Crème", "Oui"}, {f.Obj_Liste_Produits.Items(0).SubItems(1).Text, f.Obj_Liste_Produits.Items(0).SubItems(2).Text})
+        Dim ajouter = Sub(nom As String)
+                          b.Au_Dialogue(Of Form_Ajout_Produit)(Sub(d)
+                                                                   d.Obj_Zt_Produit.Text = nom
+                                                                   d.Obj_Bt_Valider.PerformClick()
+                                                               End Sub)
+                          b.Ui(Sub() f.Obj_Bt_Ajouter_Produits.PerformClick())
+                      End Sub
+        ajouter("Gel")
 
+        ' An edited product keeps its id.
         Dim lu As String = ""
         b.Au_Dialogue(Of Form_Ajout_Produit)(Sub(d)
                                                  lu = d.Obj_Zt_Produit.Text
@@ -186,14 +239,22 @@ Public Class TestsCorps
         b.Ui(Sub() f.Obj_Liste_Produits.Items(0).Selected = True)
         b.Appeler(f, "Obj_Liste_Produits_DoubleClick", f.Obj_Liste_Produits, EventArgs.Empty)
         Assert.Equal("Crème", lu)
-        Assert.Equal("Sérum", f.Obj_Liste_Produits.Items.Cast(Of ListViewItem).Single().SubItems(1).Text)
+        Assert.Equal("Sérum", f.Obj_Liste_Produits.Items(0).SubItems(1).Text)
         b.Ui(Sub() f.Obj_Bt_Modifier.PerformClick())
-        Assert.Contains("|**|Sérum|**|1|**|", Fiche(b, "PRODUITS Fiche")("donnees_produits").ToString())
+        Assert.Matches("^1\|\*\*\|Sérum\|\*\*\|1\|.*\|\*\|2\|\*\*\|Gel\|", Fiche(b, "PRODUITS Fiche")("donnees_produits").ToString())
 
+        ' On the saved sheet, reopened, an added product and a deleted one each enable the save.
+        Ouvrir(b, "PRODUITS Fiche")
+        ajouter("Huile")
+        b.Ui(Sub() f.Obj_Bt_Modifier.PerformClick())
+        Assert.Contains("|*|3|**|Huile|**|", Fiche(b, "PRODUITS Fiche")("donnees_produits").ToString())
+        Ouvrir(b, "PRODUITS Fiche")
         b.Au_Dialogue(Of Form_Ajout_Produit)(Sub(d) d.Obj_Bt_Supprimer.PerformClick())
-        b.Ui(Sub() f.Obj_Liste_Produits.Items(0).Selected = True)
+        b.Ui(Sub() f.Obj_Liste_Produits.Items(1).Selected = True)
         b.Appeler(f, "Obj_Liste_Produits_DoubleClick", f.Obj_Liste_Produits, EventArgs.Empty)
-        Assert.Empty(f.Obj_Liste_Produits.Items)
+        Assert.Equal({"Sérum", "Huile"}, f.Obj_Liste_Produits.Items.Cast(Of ListViewItem).Select(Function(l) l.SubItems(1).Text))
+        b.Ui(Sub() f.Obj_Bt_Modifier.PerformClick())
+        Assert.DoesNotContain("Gel", Fiche(b, "PRODUITS Fiche")("donnees_produits").ToString())
         Assert.Empty(b.Erreurs())
     End Sub
 
