@@ -151,14 +151,16 @@ Public Class Serveur
     End Function
 
     ''' <summary>
-    ''' Updates the row keyed by the request's cle field (nb 0 when unknown), logs what changed
-    ''' and, for a client (0) or a voucher (1), adds that as a modification comment (Source 1).
+    ''' Updates the row keyed by the request's cle field (nb 0 when unknown, and for a voucher (1)
+    ''' that already holds every value sent), logs what changed and, for a client (0) or a
+    ''' voucher (1), adds that as a modification comment (Source 1).
     ''' </summary>
     Private Function Modifier(table As List(Of JObject), p As JObject, cle As String, champs As String(), categorie As String, categorie_commentaire As Integer, ip As String) As JObject
         Dim id As String = Champ(p, cle)
         Dim ligne = table.FirstOrDefault(Function(l) Champ(l, "id") = id)
         If ligne Is Nothing Then Return Resultat(0)
         Dim changements As String = String.Join(", ", Copier(p, ligne, champs))
+        If changements = "" And categorie_commentaire = 1 Then Return Resultat(0)
         If changements = "" Then changements = "aucun changement"
         If categorie_commentaire >= 0 Then Commenter(id, categorie_commentaire, "Modification : " & changements, 1, 1, ip)
         Journal(categorie, "Modification de " & id & " : " & changements, ip)

@@ -45,8 +45,11 @@ Public Class TestsBons
         ' With Auto-Valider, the scanned voucher is marked used on the first scan, not the one shown.
         b.Ui(Sub() f.Obj_Autovalidation.Checked = True)
         Scanner(b, "BON1701")
-        b.Ui(Sub() f.Obj_Autovalidation.Checked = False)
         Assert.Equal("VOUS VENEZ DE L'UTILISER !", f.BONS_Obj_Eti_Etat_Abonnement.Text)
+        ' Scanned again, it is already used: nothing changes and the lookup's state stays.
+        Scanner(b, "BON1701")
+        b.Ui(Sub() f.Obj_Autovalidation.Checked = False)
+        Assert.Equal("Bon Utilisé", f.BONS_Obj_Eti_Etat_Abonnement.Text)
         Dim ligne = b.Serveur.Bons.Single(Function(l) l("id").ToString() = "BON1701")
         Assert.Equal("1", ligne("utiliser").ToString())
         Assert.NotEqual("", ligne("ddc").ToString())
