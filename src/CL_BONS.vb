@@ -248,11 +248,10 @@ Public Class CL_BONS
                 End If
             End With
 
-            MOTEUR.Cacher_Chargement("[BONS][AJOUTER] - Finalisation")
-
         Catch ex As Exception
             Fct_Outils.DEBUG_EXTRACT(System.Reflection.MethodInfo.GetCurrentMethod, ex)
         End Try
+        MOTEUR.Cacher_Chargement("[BONS][AJOUTER] - Finalisation")
     End Sub
     ''' <summary>
     ''' There is no Try here, so request or parsing errors reach the caller. Utiliser is always sent
@@ -272,6 +271,7 @@ Public Class CL_BONS
             _parametres.Add("Source", CInt(IIf(.BONS_Obj_Opt_Manuel.Checked, "1", "0")))
 
             Dim retour As Object = Fct_Outils.HTTP_Requete_JSON(MOTEUR.serveurUrl & "bons_json.php", _parametres)
+            MOTEUR.Cacher_Chargement("[BONS][MISE A JOUR] - Finalisation")
 
             ' True only when the server reports exactly one row changed.
             Return (retour("RESULTAT")("nb") = 1)
@@ -311,11 +311,10 @@ Public Class CL_BONS
                 End If
             End With
 
-            MOTEUR.Cacher_Chargement("[BONS][MISE A JOUR] - Finalisation")
-
         Catch ex As Exception
             Fct_Outils.DEBUG_EXTRACT(System.Reflection.MethodInfo.GetCurrentMethod, ex)
         End Try
+        MOTEUR.Cacher_Chargement("[BONS][MISE A JOUR] - Finalisation")
 
     End Sub
 
@@ -386,7 +385,7 @@ Public Class CL_BONS
                             .BackColor = Color.LightBlue
 
                             .SubItems.Add(_bon("date_creation").ToString)
-                            .SubItems.Add(Format_Codage(_bon("sujet")))
+                            .SubItems.Add(Format_Codage(_bon("description")))
                             .SubItems.Add("")
                         End With
                     End If
@@ -491,8 +490,9 @@ Public Class CL_BONS
     End Sub
     Public Sub JSON_GET()
         Dim timer_before_treatment = DateAndTime.Timer
-        ' Timer counts seconds since midnight, and 1800 seconds is half an hour.
-        If (Timer_Synchronisation - DateAndTime.Timer) < 1800 Then
+        ' Timer counts seconds since midnight, and 1800 seconds is half an hour: the list is
+        ' loaded again once half an hour has passed since the last load.
+        If Math.Abs(DateAndTime.Timer - Timer_Synchronisation) < 1800 Then
             Exit Sub
         End If
 
@@ -532,7 +532,7 @@ Public Class CL_BONS
                 Dim date_depart = Mid(date_creation, 7, 4) & "-" & Mid(date_creation, 4, 2) & "-" & Mid(date_creation, 1, 2)
 
                 '--- GESTION DES VALEURS
-                Dim BON_PTR As New CL_BON_CADEAU(CDate(bon("date_creation")))
+                Dim BON_PTR As New CL_BON_CADEAU(If(IsDate(date_creation), CDate(date_creation), Nothing))
                 With BON_PTR
                     .Filtrer = False
 
@@ -546,7 +546,7 @@ Public Class CL_BONS
                     End If
 
                     .Tag = UCase(id)
-                    .Date_Achat = CDate(date_depart)
+                    If IsDate(date_depart) Then .Date_Achat = CDate(date_depart)
                     .Source = source
                     .Utilise = utiliser
 

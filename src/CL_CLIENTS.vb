@@ -176,10 +176,9 @@ Public Class CL_CLIENTS
                 'On controle les dates
                 If IsDate(.CLIENTS_Obj_Zt_DateA.Value) And IsDate(.CLIENTS_Obj_Zt_DateE.Value) Then
 
-                    ' This count is in hours: an expiry at this time tomorrow gives 24.
-                    ' Retourne_Details_Invalidite_Client only tests it against zero, so an expiry
-                    ' earlier today already counts as expired.
-                    NbJoursAvantExpiration = DateDiff(DateInterval.Hour, Date.Now, .CLIENTS_Obj_Zt_DateE.Value)
+                    ' This count is in whole days, as in the list and the record views, so an
+                    ' expiry earlier today still gives 0 and counts as valid.
+                    NbJoursAvantExpiration = DateDiff(DateInterval.Day, Date.Now, .CLIENTS_Obj_Zt_DateE.Value)
                     ' These are days since the start date. A start date in the future gives a
                     ' negative count, reported as "Abonnement épuisé" unless PLV is checked.
                     NbJoursAbonnés = DateDiff(DateInterval.Day, .CLIENTS_Obj_Zt_DateA.Value, Date.Now)
@@ -401,7 +400,7 @@ Public Class CL_CLIENTS
     Public Sub Recuperer_Liste_Tous_Les_Clients()
         'de tous les clients dans ce périmétre
 
-        If Timer_Synchronisation - DateAndTime.Timer < 1800 Then Exit Sub
+        If Math.Abs(DateAndTime.Timer - Timer_Synchronisation) < 1800 Then Exit Sub
 
         nb_Clients_Caches = 0
         LISTE.Clear()
@@ -656,11 +655,11 @@ Public Class CL_CLIENTS
 
         Try
 
+            'On controle si le client a bien un tag
+            If Trim(id_client) = "" Then Return ""
+
             'On montre le chargement
             MOTEUR.Montrer_Chargement("[CLIENTS][RECHERCHE ID] - Initialisation")
-
-            'On controle si le client a bien un tag
-            If Trim(id_client) = "" Then Return False
 
             '_____________________________________________
             'Récuperation du dernier commentaire du client

@@ -189,13 +189,12 @@ Public Class CL_Moteur
             ' The response is not read, so only an exception shows a failed delete.
             Dim resultat As Object = HTTP_Requete_JSON(serveurUrl & "commentaires_json.php", P)
 
-            Cacher_Chargement("[COMMENTAIRE][DELETE] - Finalisation")
-
         Catch ex As Exception
 
             DEBUG_EXTRACT(System.Reflection.MethodBase.GetCurrentMethod, ex)
 
         End Try
+        Cacher_Chargement("[COMMENTAIRE][DELETE] - Finalisation")
 
     End Sub
 
@@ -236,13 +235,12 @@ Public Class CL_Moteur
 
             HISTORIQUE.Obj_Liste_Historique.Items.AddRange(liste_items.ToArray)
 
-            Cacher_Chargement("[HISTORIQUE][LISTE] - Finalisation")
-
         Catch ex As Exception
 
             DEBUG_EXTRACT(System.Reflection.MethodBase.GetCurrentMethod, ex)
 
         End Try
+        Cacher_Chargement("[HISTORIQUE][LISTE] - Finalisation")
 
     End Sub
 

@@ -9,8 +9,8 @@ Public Class CL_RECHERCHE
     Dim champs() As String
 
     ''' <summary>
-    ''' The text is trimmed and lower-cased. If it is empty, the word list stays empty and
-    ''' Verification returns True for every row, because 0 = 0.
+    ''' The text is trimmed, lower-cased and split on each separator. If it is empty, the word list
+    ''' stays empty and Verification returns True for every row, as there is no word to find.
     ''' </summary>
     Sub New(_texte_a_chercher)
 
@@ -21,7 +21,7 @@ Public Class CL_RECHERCHE
             Dim liste_separateurs() As String = New String() {"+", " ", ";", ","}
             For Each element_separateur As String In liste_separateurs
 
-                Dim liste_resultat() As String = Split(texte, "+")
+                Dim liste_resultat() As String = texte.Split(liste_separateurs, StringSplitOptions.RemoveEmptyEntries)
                 For Each resultat As String In liste_resultat
                     If (Not liste_de_mots.Contains(resultat)) Then liste_de_mots.Add(resultat)
                 Next
@@ -59,8 +59,8 @@ Public Class CL_RECHERCHE
             'RECHERCHE PARTIELLE
             For Each element_recherche As String In liste_de_mots
                 For i As Integer = 0 To (champs.Count - 1)
-                    ' An index is added once per word that hits it. For example, words "a" and "b"
-                    ' with field "ab" add index 0 twice, which meets the word count of 2.
+                    ' An index is added once per word that hits it, for Colorie. For example, words
+                    ' "a" and "b" with field "ab" add index 0 twice.
                     If champs(i) <> "" And champs(i).Contains(element_recherche) Then
                         recherche_partielle.Add(i)
                     End If
@@ -68,7 +68,8 @@ Public Class CL_RECHERCHE
             Next
         End If
 
-        Return (recherche_complete.Count = liste_de_mots.Count) Or (recherche_partielle.Count = liste_de_mots.Count)
+        ' The row matches when every word is found in at least one field.
+        Return liste_de_mots.All(Function(mot) champs.Any(Function(champ) champ <> "" And champ.Contains(mot)))
 
     End Function
 

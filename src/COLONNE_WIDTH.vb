@@ -4,12 +4,12 @@ Public Class COLONNE_WIDTH
     Public minimum As Integer = 0
     Public Sub New(_m As Integer, Optional _b As Boolean = True, Optional _v As Integer = -1)
         minimum = _m
-        valeur = _v
+        _val = _v
         bloque = _b
     End Sub
     ''' <summary>
     ''' Reads never go below minimum, and writes are ignored while bloque is True, so a locked
-    ''' column keeps its width.
+    ''' column keeps the width it was created with.
     ''' </summary>
     Public Property valeur As Integer
         Get

@@ -432,11 +432,15 @@ Public Class Cl_Corps
                 ' The number is centred in the 100-pixel square at X,Y, whatever the marker's
                 ' diameter.
                 gr.DrawString(serveur_zone.Id.ToString, selectFont, Brushes.Black, New Point(serveur_zone.Graph.X + (100 - sizes.Width) / 2, serveur_zone.Graph.Y + (100 - sizes.Height) / 2))
+                myBrush.Dispose() : border_pen.Dispose() : selectFont.Dispose()
 
             End If
         Next
+        gr.Dispose()
 
+        Dim ancienne As Image = _obj_image.Image
         _obj_image.Image = bmp
+        If ancienne IsNot Nothing Then ancienne.Dispose()
     End Sub
 
     Sub Dessine(ByRef _gr As Graphics, ByRef _zone As Cl_FicheCorps.Cl_Seance, ByRef _select As Cl_FicheCorps.Cl_Seance)
@@ -510,6 +514,7 @@ Public Class Cl_Corps
                 form_ajout.SeanceEnQuestion = partie_entier
                 form_ajout.ShowDialog()
                 If form_ajout.modification Then FORM.Modification_Donnes()
+                form_ajout.Dispose()
             Else
                 _select.Graph.Zone_Id = idImage
                 _select.Graph.X = x
@@ -583,11 +588,13 @@ Public Class Cl_Corps
             Dim is_good As Boolean = False
 
             ' Only the first returned row is used. The form is filled only if one came back.
-            For Each client In result("CORPS_FICHE")
-                LISTE_FICHES(Me.idSoin) = Traitement_Donnes_Fiche(client)
-                is_good = True
-                Exit For
-            Next
+            If Not result("CORPS_FICHE") Is Nothing Then
+                For Each client In result("CORPS_FICHE")
+                    LISTE_FICHES(Me.idSoin) = Traitement_Donnes_Fiche(client)
+                    is_good = True
+                    Exit For
+                Next
+            End If
 
             If is_good Then
                 verrou_interface = True

@@ -18,7 +18,7 @@ Public Class CL_GRILLE_DEBUG
         Public alignement As ENUM_Alignement
         Public longueur As Integer
         Public Sub New(_txt As String, _align As ENUM_Alignement, Optional _longueur As Integer = -1)
-            If _txt = "" And _longueur = -1 Then longueur = 3
+            If _txt = "" And _longueur = -1 Then _longueur = 3
             texte = _txt
             alignement = _align
             If _longueur = -1 Then
@@ -94,10 +94,10 @@ Public Class CL_GRILLE_DEBUG
 
         Dim r As String = ""
 
-        ' Text at least as long as the column keeps its first Len - 4 characters plus "...", so
-        ' "ABCDEFGH" in width 6 gives " ABCD...". Three characters or fewer become a single space.
-        If Len(txt) + 1 > longueur Then
-            r = " " & Mid(txt, 1, Math.Max(Len(txt) - 4, 0)) & IIf(Len(txt) > 3, "...", "")
+        ' Text longer than the column keeps its first longueur - 4 characters plus "...", so
+        ' "ABCDEFGH" in width 6 gives " AB...". Three characters or fewer become a single space.
+        If Len(txt) > longueur Then
+            r = " " & Mid(txt, 1, Math.Max(longueur - 4, 0)) & IIf(Len(txt) > 3, "...", "")
         ElseIf Len(txt) = longueur Then
             r = " " & txt
         Else

@@ -41,7 +41,8 @@ Module Fct_Outils
             ' S'il sagit de mon PC : Connexion via PROXY
             If My.Computer.Name = "PC-DEV-01" Then
                 Dim proxyObject As New WebProxy("proxy.example", 3128)
-                proxyObject.Credentials = New NetworkCredential("DOMAINE\utilisateur", "<MOT_DE_PASSE_PROXY>")
+                ' The proxy account comes from the settings of this machine's ObvaRel.exe.config.
+                proxyObject.Credentials = New NetworkCredential(My.Settings.proxyUtilisateur, My.Settings.proxyMotDePasse)
                 httpWebRequest.Proxy = proxyObject
             End If
             '------------------------

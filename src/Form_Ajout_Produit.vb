@@ -57,8 +57,8 @@ Public Class Form_Ajout_Produit
             Next
 
             With p
-                ' The date always starts at the current time, not at the stored creation date.
-                Obj_Date.Value = DateTime.Now
+                ' A stored product shows its creation date; a new one starts at the current time.
+                Obj_Date.Value = If(IsDate(.Date_Creation), CDate(.Date_Creation), DateTime.Now)
                 Obj_Opt_Vendu.Checked = .Vendu
                 Obj_Zt_Produit.Text = .Produit
                 Obj_Zt_Operateur.Text = .Operateur

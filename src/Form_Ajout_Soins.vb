@@ -49,9 +49,11 @@ Public Class Form_Ajout_Soins
         'Initialisation des textboxs :
         Obj_Zt_Commentaire.Text = SeanceEnQuestion.Commentaire
         ' Setting these texts raises the TextChanged handlers whenever the value differs from the
-        ' box's current text, which sets modification and shows the save button.
+        ' box's current text; the session is not changed for all that, so the flag and the save
+        ' button are put back.
         Obj_Zt_Operateur.Text = SeanceEnQuestion.Operateur
         Obj_Zt_Reglages.Text = SeanceEnQuestion.Reglages
+        modification = False : Obj_Bt_Valider.Visible = False
 
         'Initialisation de la Date :
         If SeanceEnQuestion.Date_Creation <> "" Then
@@ -69,6 +71,8 @@ Public Class Form_Ajout_Soins
 
     Private Sub Obj_Img_Corps_Select_MouseDown(sender As Object, e As MouseEventArgs) Handles Obj_Img_Corps_Select.MouseDown
         MOTEUR.CORPS.Action_Image(sender, e, SeanceEnQuestion)
+        ' The session's marker has moved.
+        Modification_Donnees()
 
     End Sub
 
@@ -184,13 +188,18 @@ Public Class Form_Ajout_Soins
         Dim hf = g.MeasureString(texte, drawFont)
         ' Centres the Id text; for example, text 30 wide gives (64 - 30) / 2 = 17.
         g.DrawString(texte, drawFont, Brushes.Black, New Point(x + ((largCircle - hf.Width) / 2), y + ((hautCircle - hf.Height) / 2)))
+        g.Dispose() : p.Dispose() : pen.Dispose() : drawFont.Dispose()
 
+        Dim ancienne As Image = Obj_Img.Image
         Obj_Img.Image = imgDraw
+        If ancienne IsNot Nothing Then ancienne.Dispose()
 
     End Sub
 
     Private Sub Obj_Bt_Fermer_Click(sender As Object, e As EventArgs) Handles Obj_Bt_Fermer.Click
-        Supprimer_Seance()
+        ' Only a session just made by a click on a figure and never validated (no date yet) is
+        ' taken away.
+        If SeanceEnQuestion.Date_Creation = "" Then Supprimer_Seance()
         Me.Close()
     End Sub
 

@@ -120,7 +120,8 @@ Partial Public Class Form_Bons
         Select Case BONS_Obj_Onglets.SelectedIndex
 
             ' Index 2 is "Liste des bons". This runs on a mouse click on the tab strip, so
-            ' clicking the list tab again downloads everything again before filtering and display.
+            ' clicking the list tab again filters and displays again, downloading everything again
+            ' once half an hour has passed since the last download.
             Case 2
                 'Juste un affichage de la liste. Pas de validation
 
@@ -152,7 +153,7 @@ Partial Public Class Form_Bons
                     If DEF = CL_BONS.ENUM_Etat_Bon.ExitePas Then
 
                         BONS_Obj_Bt_Ajouter_Modifier.Text = "&Ajouter Bon"
-                        BONS_Obj_Zt_TagCode.Enabled = True
+                        BONS_Obj_Zt_TagCode.Enabled = False
 
                     Else
 

@@ -50,12 +50,12 @@ Partial Public Class Form_Clients
     End Sub
 
     ''' <summary>
-    ''' This is a case-insensitive Contains on the trimmed text, so BSAB or BSFUL may appear
-    ''' anywhere in it. Both tests are evaluated because And does not short-circuit.
+    ''' This is a case-insensitive StartsWith on the trimmed text, so the tag must begin with BSAB
+    ''' or BSFUL. Both tests are evaluated because And does not short-circuit.
     ''' </summary>
     Private Sub Obj_Bt_Ajouter_Modifier_Click(sender As Object, e As EventArgs) Handles CLIENTS_Obj_Bt_Ajouter_Modifier.Click
         ' --- Contrôle la validite du numeros de cartes
-        If Not UCase(Trim(CLIENTS_Obj_Zt_TagCode.Text)).Contains("BSAB") And Not UCase(Trim(CLIENTS_Obj_Zt_TagCode.Text)).Contains("BSFUL") Then
+        If Not UCase(Trim(CLIENTS_Obj_Zt_TagCode.Text)).StartsWith("BSAB") And Not UCase(Trim(CLIENTS_Obj_Zt_TagCode.Text)).StartsWith("BSFUL") Then
             MsgBox("Le tag doit commencer par BSAB ou BSFUL !", MsgBoxStyle.Information, "Renrerio")
             Exit Sub
         End If
@@ -81,7 +81,7 @@ Partial Public Class Form_Clients
                         Case ""
                             ' --- Le tagcode n'est pas encore affecté : on propose l'ajout
                             CLIENTS_Obj_Bt_Ajouter_Modifier.Text = "&Ajouter Client"
-                            CLIENTS_Obj_Zt_TagCode.Enabled = True
+                            CLIENTS_Obj_Zt_TagCode.Enabled = False
                         Case Else
                             ' --- Non, le client existe dans la DB
                             MsgBox("Le numéro de carte (TagCode) est déjà utilisé par un autre client (" & Client_Existant & ").", MsgBoxStyle.Information, "Renrerio")
@@ -300,7 +300,7 @@ Partial Public Class Form_Clients
                                              , Me.Obj_Liste_Clients_Inactifs)
     End Sub
 
-    Private Sub CLIENTS_Obj_Liste_Chercher_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Obj_Liste_Chercher.SelectedIndexChanged
+    Private Sub CLIENTS_Obj_Liste_Chercher_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Obj_Liste_Chercher.SizeChanged
         ' --- Redim
         COLONNES_REDIM.CALCUL(New COLONNE_WIDTH() {New COLONNE_WIDTH(25, True, -1) _
                                              , New COLONNE_WIDTH(100, True, -1) _

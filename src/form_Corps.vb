@@ -272,9 +272,10 @@ Public Class Form_Corps
 
             ' NB SEANCES
             If obj Is Obj_Zt_NbSeances Then
-                ' An empty or non-numeric entry becomes "0". Setting Text raises TextChanged
-                ' again, so this method re-enters once before the outer call finishes.
-                If IsNumeric(Obj_Zt_NbSeances.Text) = False Then
+                ' An entry that is not a whole number within Integer range becomes "0". Setting
+                ' Text raises TextChanged again, so this method re-enters once before the outer
+                ' call finishes.
+                If Integer.TryParse(Obj_Zt_NbSeances.Text, Nothing) = False Then
                     Obj_Zt_NbSeances.Text = "0"
                 End If
                 .LISTE_FICHES(.idSoin).NbSeance = CInt(Obj_Zt_NbSeances.Text)
@@ -343,6 +344,7 @@ Public Class Form_Corps
             f.SeanceEnQuestion = seanceAmodifier
             f.ShowDialog()
             If f.modification Then Modification_Donnes()
+            f.Dispose()
         End If
 
      
@@ -358,6 +360,7 @@ Public Class Form_Corps
         Dim f As New Form_Ajout_Produit(MOTEUR, -1, True)
         f.ShowDialog()
         If f.modification Then Modification_Donnes()
+        f.Dispose()
     End Sub
 
     Private Sub Obj_Liste_Produits_DoubleClick(sender As Object, e As EventArgs) Handles Obj_Liste_Produits.DoubleClick
@@ -369,6 +372,7 @@ Public Class Form_Corps
         Dim f As New Form_Ajout_Produit(MOTEUR, idProduit, False)
         f.ShowDialog()
         If f.modification Then Modification_Donnes()
+        f.Dispose()
 
      
     End Sub

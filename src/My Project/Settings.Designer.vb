@@ -67,6 +67,22 @@ Namespace My
             End Get
         End Property
 
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("")>
+        Public ReadOnly Property proxyUtilisateur() As String
+            Get
+                Return CType(Me("proxyUtilisateur"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("")>
+        Public ReadOnly Property proxyMotDePasse() As String
+            Get
+                Return CType(Me("proxyMotDePasse"), String)
+            End Get
+        End Property
+
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>

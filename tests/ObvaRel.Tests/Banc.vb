@@ -160,6 +160,21 @@ Public Class Banc
     End Function
 
     ''' <summary>
+    ''' Runs the action with the program pointed at a closed port of 127.0.0.1, as when the service
+    ''' can't be reached. An error that leaves the program's handler is let go: the test looks at
+    ''' what the window shows afterwards.
+    ''' </summary>
+    Public Sub Sans_Service(action As Action)
+        MOTEUR.serveurUrl = "http://127.0.0.1:1/"
+        Try
+            action()
+        Catch ex As InvalidOperationException
+        Finally
+            MOTEUR.serveurUrl = Url
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Puts rows in the stand-in, as earlier inserts would have.
     ''' </summary>
     Public Sub Client(id As String, debut As Date, fin As Date, systeme As String, Optional nom As String = "")

@@ -56,6 +56,12 @@ Public Class TestsBons
         Assert.Equal(achat.ToString("dd/MM/yyyy"), ligne("date_creation").ToString())
         Assert.Equal("0", b.Serveur.Bons.Single(Function(l) l("id").ToString() = "BON1703")("utiliser").ToString())
         Assert.Empty(b.Erreurs())
+
+        ' With the service out of reach, the loading panel does not stay up.
+        b.Ui(Sub() f.Obj_Autovalidation.Checked = True)
+        b.Sans_Service(Sub() Scanner(b, "BON1701"))
+        b.Ui(Sub() f.Obj_Autovalidation.Checked = False)
+        Assert.False(b.FORM.Obj_Panneau_Chargement.Visible)
     End Sub
 
     <Fact>
@@ -70,6 +76,8 @@ Public Class TestsBons
         Assert.Equal(New Date(2027, 12, 2), f.BONS_Obj_Zt_DateE.Value.Date)
         b.Ui(Sub() f.BONS_Obj_Bt_Ajouter_Modifier.PerformClick())
         Assert.Equal("&Ajouter Bon", f.BONS_Obj_Bt_Ajouter_Modifier.Text)
+        ' The checked number can no longer be changed.
+        Assert.False(f.BONS_Obj_Zt_TagCode.Enabled)
         b.Ui(Sub() f.BONS_Obj_Bt_Ajouter_Modifier.PerformClick())
         Assert.Contains("Le bon a bien été ajouté.", b.Messages)
         Dim ligne = b.Serveur.Bons.Single(Function(l) l("id").ToString() = "BON1801")
@@ -129,6 +137,14 @@ Public Class TestsBons
              End Sub)
         Assert.Equal({"BON2001", "BON2002", "BON2003", "BON2004"}, tags().OrderBy(Function(t) t))
         Assert.Equal("4 bons trouvés avec ses critères de recherche.", b.FORM.Obj_Eti_Info.Text)
+
+        ' Half an hour after the last download, the list is downloaded again.
+        b.Bon("BON2005", Date.Today.AddMonths(-1), 0)
+        b.Ui(Sub()
+                 b.MOTEUR.BONS.Timer_Synchronisation = DateAndTime.Timer - 1801
+                 f.Obj_Bt_Bouton.PerformClick()
+             End Sub)
+        Assert.Contains("BON2005", tags())
 
         ' The state list ticks its criterion; the tab click filters and shows again.
         b.Ui(Sub()

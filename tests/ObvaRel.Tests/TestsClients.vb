@@ -69,6 +69,7 @@ Public Class TestsClients
                  f.CLIENTS_Obj_Bt_Ajouter_Modifier.PerformClick()
              End Sub)
         Assert.Equal("&Ajouter Client", f.CLIENTS_Obj_Bt_Ajouter_Modifier.Text)
+        Assert.False(f.CLIENTS_Obj_Zt_TagCode.Enabled)
         b.Ui(Sub() f.CLIENTS_Obj_Bt_Ajouter_Modifier.PerformClick())
         Assert.Contains("Le client a bien été ajouté.", b.Messages)
         Dim ligne = b.Serveur.Clients.Single(Function(c) c("id").ToString() = "BSAB9001")
@@ -192,6 +193,12 @@ Public Class TestsClients
         Assert.Equal(100, f.Obj_Liste_Clients_Actifs.Columns(1).Width)
         Assert.Equal(CInt(300 * (f.Obj_Liste_Clients_Actifs.Width - 270) / 510), f.Obj_Liste_Clients_Actifs.Columns(6).Width)
 
+        ' Half an hour after the last download, the list is downloaded again.
+        b.Client("BSAB1204", Date.Today.AddMonths(-1), Date.Today.AddMonths(11), "ANT12-ACTIF", "NOUVELLE")
+        b.Ui(Sub() b.MOTEUR.CLIENTS.Timer_Synchronisation = DateAndTime.Timer - 1801)
+        b.Appeler(f, "CLIENTS_TabControl1_Click", f.CLIENTS_Obj_Onglets, EventArgs.Empty)
+        Assert.Contains("BSAB1204", tags(f.Obj_Liste_Clients_Actifs))
+
         ' A double-click opens the client.
         b.Ui(Sub() f.Obj_Liste_Clients_Actifs.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = "BSAB1201").Selected = True)
         b.Appeler(f, "Obj_Liste_Clients_DoubleClick", f.Obj_Liste_Clients_Actifs, EventArgs.Empty)
@@ -221,8 +228,14 @@ Public Class TestsClients
         b.Appeler(f, "Obj_Zt_Chercher_KeyDown", f.Obj_Zt_Chercher, New KeyEventArgs(Keys.Enter))
         Assert.Equal(Color.LightCoral, f.Obj_Liste_Chercher.Items.Cast(Of ListViewItem).Single().SubItems(2).BackColor)
 
+        ' Each word, split on spaces or "+", must be found; "/20" is in both dates, "inconnu" nowhere.
         b.Ui(Sub()
-                 f.Obj_Zt_Chercher.Text = "introuvable"
+                 f.Obj_Zt_Chercher.Text = "legrand bsab13"
+                 f.Obj_Bt_Chercher.PerformClick()
+             End Sub)
+        Assert.Single(f.Obj_Liste_Chercher.Items)
+        b.Ui(Sub()
+                 f.Obj_Zt_Chercher.Text = "/20+inconnu"
                  f.Obj_Bt_Chercher.PerformClick()
              End Sub)
         Assert.Empty(f.Obj_Liste_Chercher.Items)

@@ -161,9 +161,12 @@ Public Class TestsCorps
                                                d.Close()
                                            End Sub)
         Dim avant = seance.Graph.X
+        Dim image_avant = f.Obj_Img_Corps1.Image
         Cliquer(b, f, f.Obj_Img_Corps1, 60, 90)
         Assert.Same(seance, ouverte)
         Assert.NotEqual(avant, seance.Graph.X)
+        ' The figure drawn before is released.
+        Assert.Throws(Of ArgumentException)(Function() image_avant.Width)
 
         ' A double-click on the row edits the session.
         b.Au_Dialogue(Of Form_Ajout_Soins)(Sub(d)
@@ -173,6 +176,11 @@ Public Class TestsCorps
         b.Ui(Sub() f.Obj_Liste_Seances.Items(0).Selected = True)
         b.Appeler(f, "Obj_Liste_Seances_DoubleClick", f.Obj_Liste_Seances, EventArgs.Empty)
         Assert.Equal("Ventre et hanches", f.Obj_Liste_Seances.Items(0).SubItems(4).Text)
+        ' Fermer leaves a validated session.
+        b.Au_Dialogue(Of Form_Ajout_Soins)(Sub(d) d.Obj_Bt_Fermer.PerformClick())
+        b.Ui(Sub() f.Obj_Liste_Seances.Items(0).Selected = True)
+        b.Appeler(f, "Obj_Liste_Seances_DoubleClick", f.Obj_Liste_Seances, EventArgs.Empty)
+        Assert.Single(seances)
 
         ' Supprimer (after Yes) and Fermer on a new marker both take the session away.
         b.Au_Dialogue(Of Form_Ajout_Soins)(Sub(d) d.Obj_Bt_Supprimer.PerformClick())
@@ -216,6 +224,7 @@ Public Class TestsCorps
                                                  d.Obj_Zt_Produit.Text = "Crème"
                                                  d.Obj_Opt_Vendu.Checked = True
                                                  d.Obj_Zt_Operateur.Text = "Sophie"
+                                                 d.Obj_Date.Value = New Date(2026, 12, 1, 10, 0, 0)
                                                  d.Obj_Bt_Valider.PerformClick()
                                              End Sub)
         b.Ui(Sub() f.Obj_Bt_Ajouter_Produits.PerformClick())
@@ -229,16 +238,19 @@ Public Class TestsCorps
                       End Sub
         ajouter("Gel")
 
-        ' An edited product keeps its id.
+        ' An edited product keeps its id and shows its date.
         Dim lu As String = ""
+        Dim date_lue As Date
         b.Au_Dialogue(Of Form_Ajout_Produit)(Sub(d)
                                                  lu = d.Obj_Zt_Produit.Text
+                                                 date_lue = d.Obj_Date.Value
                                                  d.Obj_Zt_Produit.Text = "Sérum"
                                                  d.Obj_Bt_Valider.PerformClick()
                                              End Sub)
         b.Ui(Sub() f.Obj_Liste_Produits.Items(0).Selected = True)
         b.Appeler(f, "Obj_Liste_Produits_DoubleClick", f.Obj_Liste_Produits, EventArgs.Empty)
         Assert.Equal("Crème", lu)
+        Assert.Equal(New Date(2026, 12, 1, 10, 0, 0), date_lue)
         Assert.Equal("Sérum", f.Obj_Liste_Produits.Items(0).SubItems(1).Text)
         b.Ui(Sub() f.Obj_Bt_Modifier.PerformClick())
         Assert.Matches("^1\|\*\*\|Sérum\|\*\*\|1\|.*\|\*\|2\|\*\*\|Gel\|", Fiche(b, "PRODUITS Fiche")("donnees_produits").ToString())

@@ -182,6 +182,11 @@ Public Class TestsProgramme
         b.Appeler(h, "Obj_Liste_Historique_SizeChanged", h.Obj_Liste_Historique, EventArgs.Empty)
         Assert.Equal(120, h.Obj_Liste_Historique.Columns(1).Width)
         Assert.Equal(CInt(300 * (h.Obj_Liste_Historique.Width - 335) / 320), h.Obj_Liste_Historique.Columns(3).Width)
+
+        ' With the service out of reach, the loading panel goes and the menu comes back.
+        b.Sans_Service(Sub() b.Ui(Sub() b.FORM.Obj_Bt_Select_Historique.PerformClick()))
+        Assert.False(b.FORM.Obj_Panneau_Chargement.Visible)
+        Assert.True(b.FORM.Obj_Menu.Enabled)
     End Sub
 
 End Class

@@ -115,6 +115,8 @@ Public Class TestsRegles
         Dim libre As New COLONNE_WIDTH(40, False, -1)
         libre.valeur = 10
         Assert.Equal(40, libre.valeur)
+        ' A width given at creation is kept, locked or not.
+        Assert.Equal(80, New COLONNE_WIDTH(50, True, 80).valeur)
 
         Dim liste As New ListView With {.Width = 520}
         For i = 0 To 2 : liste.Columns.Add("c" & i, 7) : Next
@@ -126,8 +128,8 @@ Public Class TestsRegles
     <Fact>
     Public Sub Grille_De_Debogage_Mise_En_Forme()
         Dim grille As New CL_GRILLE_DEBUG()
-        Assert.Equal(" ABCD...", grille.FORMAT_TXT("ABCDEFGH", CL_GRILLE_DEBUG.ENUM_Alignement.Gauche, 6))
-        Assert.Equal(" ", grille.FORMAT_TXT("ABC", CL_GRILLE_DEBUG.ENUM_Alignement.Gauche, 3))
+        Assert.Equal(" AB...", grille.FORMAT_TXT("ABCDEFGH", CL_GRILLE_DEBUG.ENUM_Alignement.Gauche, 6))
+        Assert.Equal(" ", grille.FORMAT_TXT("ABC", CL_GRILLE_DEBUG.ENUM_Alignement.Gauche, 2))
         Assert.Equal("  1   ", grille.FORMAT_TXT("1", CL_GRILLE_DEBUG.ENUM_Alignement.Centre, 6))
         Assert.Equal(" ab   ", grille.FORMAT_TXT("ab", CL_GRILLE_DEBUG.ENUM_Alignement.Gauche, 5))
         Assert.Equal("  ab ", grille.FORMAT_TXT("ab", CL_GRILLE_DEBUG.ENUM_Alignement.Droite, 5))
