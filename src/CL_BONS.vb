@@ -366,7 +366,7 @@ Public Class CL_BONS
                     Me.MOTEUR.Afficher_Commentaires(Me.FORM.Obj_Liste_Informations, _commentaire, Me.FORM.AffichermodificationToolStripMenuItem.Checked, Me.FORM.AffichercommentairesToolStripMenuItem.Checked)
                     If _bon("commentaire").ToString <> "" Then
                         ' Inserting at index 0 after Afficher_Commentaires places these rows above
-                        ' the loaded comments. The row inserted at 341 comes last, so it ends up
+                        ' the loaded comments. The description row is inserted last, so it ends up
                         ' on top.
                         With Me.FORM.Obj_Liste_Informations.Items.Insert(0, "")
                             .Tag = ""
@@ -417,7 +417,7 @@ Public Class CL_BONS
                     Dim nb_Jours_Restants As Integer = Get_Jours_Restants(CDate(date_fin))
 
                     ' This only sets the label text for Utilise and Perime. The red colour and
-                    ' invalid icons are applied at 390 for every state other than Valide.
+                    ' invalid icons are applied below for every state other than Valide.
                     Select Case etat
                         Case ENUM_Etat_Bon.Valide
                             MOTEUR.BONS.FORM.BONS_Obj_Eti_Etat_Abonnement.Text = "Bon Valide"
@@ -508,7 +508,7 @@ Public Class CL_BONS
             Dim retour As Object = Fct_Outils.HTTP_Requete_JSON(MOTEUR.serveurUrl & "bons_json.php", _parametres)
             Debug.Print(">> " & DateAndTime.Timer - timer_get)
             ' The list and all counters are reset before the loop. If an exception is raised
-            ' inside the loop, the label at 523 reports whatever was counted up to that point.
+            ' inside the loop, the label after it reports whatever was counted up to that point.
             LISTE.Clear()
             nbBons = 0
 
@@ -522,7 +522,8 @@ Public Class CL_BONS
                 Dim date_creation As String = bon("date_creation").ToString
                 Dim ddc As String = bon("ddc").ToString
                 ' Source 0 means web and any other value means manual. This matches the radio
-                ' buttons at 359 and the 1/0 sent from the Manuel option on insert and update.
+                ' buttons set in JSON_GET_ID and the 1/0 sent from the Manuel option on insert and
+                ' update.
                 Dim source As String = IIf(CInt(bon("source")) = 0, "web", "manuel")
                 Dim commentaire As String = Format_Codage(bon("commentaire").ToString)
                 Dim utiliser As Boolean = CInt(bon("utiliser")) = 1

@@ -294,7 +294,7 @@ Public Class Form_Corps
 
             ' Verrouillage interface 
             Obj_Zt_NbSeances.Enabled = Obj_Option_Forfait.Checked
-            ' After any edit, the button caption "&Créer" becomes "&Enregistrer".
+            ' After any edit, the button caption ("&Ajouter" for a new sheet) becomes "&Enregistrer".
             Obj_Bt_Modifier.Text = "&Enregistrer"
             Obj_Bt_Modifier.Enabled = True
             .modification = True
