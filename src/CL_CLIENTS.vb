@@ -272,7 +272,7 @@ Public Class CL_CLIENTS
         _FORM_MAIN.Obj_Conteneur_Principal.Panel2.Controls.Add(FORM.Obj_Cadre_Clients)
     End Sub
 
-    Public Function Quel_type_paiement() As String
+    Public Function Quel_Type_Paiement() As String
         ' Later checks override earlier ones, so if several options are checked PART wins, then
         ' PLV, then ANT6. With none checked the type is ANT12.
         Dim type_paiement As String = "ANT12"
@@ -465,12 +465,12 @@ Public Class CL_CLIENTS
             For Each _client As CL_CLIENT In LISTE
 
                 'Etat de l'abonnement
-                Dim paiement_auto As Boolean = True
+                Dim client_actif As Boolean = True
                 Dim TypeAbonn As CL_CLIENT._TypeAbonn = CL_CLIENT._TypeAbonn.ANT
                 If _client.systeme IsNot Nothing Then
                     ' "INACTIF" is searched rather than "ACTIF" because "ACTIF" is contained in
                     ' "INACTIF".
-                    If _client.systeme.Contains("INACTIF") Then paiement_auto = False Else paiement_auto = True
+                    If _client.systeme.Contains("INACTIF") Then client_actif = False Else client_actif = True
                     ' "ANT6" is tested before "ANT" because "ANT6" contains "ANT", and the Else
                     ' keeps the shorter match from overriding it. PLV and PART are tested
                     ' afterwards, so PART wins when several appear, and ANT stays when nothing
@@ -497,7 +497,7 @@ Public Class CL_CLIENTS
                     ' The third argument is whether the type is PLV, which skips both date checks.
                     ' The fourth is true unless systeme contains "INACTIF". The fifth is true only
                     ' when a default label was built above.
-                    Dim liste_erreur As List(Of String) = Retourne_Details_Invalidite_Client(NbJoursAvantExpiration, NbJoursAbonnés, TypeAbonn = CL_CLIENT._TypeAbonn.PLV, paiement_auto, defaut_paiement_label <> "")
+                    Dim liste_erreur As List(Of String) = Retourne_Details_Invalidite_Client(NbJoursAvantExpiration, NbJoursAbonnés, TypeAbonn = CL_CLIENT._TypeAbonn.PLV, client_actif, defaut_paiement_label <> "")
                     AbonnementValide = liste_erreur.Count = 0
 
                 End If
@@ -521,7 +521,7 @@ Public Class CL_CLIENTS
                     If _client.systeme IsNot Nothing AndAlso _client.systeme.Contains("ANT6") Then .SubItems(5).Text = "(ANT6)" Else If _client.systeme IsNot Nothing AndAlso _client.systeme.Contains("ANT") Then .SubItems(5).Text = "(ANT12)"
                     If _client.systeme IsNot Nothing AndAlso _client.systeme.Contains("PART") Then .SubItems(5).Text = "(PART)"
 
-                    If AbonnementValide Then .StateImageIndex = 0 Else If Not paiement_auto Then .StateImageIndex = 3
+                    If AbonnementValide Then .StateImageIndex = 0 Else If Not client_actif Then .StateImageIndex = 3
 
                     ' The image is 0 when valid and 3 otherwise; a payment default switches it to
                     ' 2 below.
@@ -705,10 +705,10 @@ Public Class CL_CLIENTS
                 If Not IsDate(DATE_EXP) Then DATE_EXP = "01/01/1901"
 
                 Dim date_exp_nbjour As Integer = -1
-                Dim date_exp_nbheure As Integer = 0
+                Dim date_abo_nbjour As Integer = 0
                 date_exp_nbjour = DateDiff(DateInterval.Day, Date.Now, CDate(DATE_EXP))
-                ' This holds days since the start date, and it is passed as NbJoursAbonnés.
-                date_exp_nbheure = DateDiff(DateInterval.Day, CDate(DATE_ABO), Date.Now)
+                ' Days since the start date, passed as NbJoursAbonnés.
+                date_abo_nbjour = DateDiff(DateInterval.Day, CDate(DATE_ABO), Date.Now)
 
                 id_client_nomprenom = Trim(nclient_nom) & " " & Trim(nclient_prenom)
 
@@ -756,7 +756,7 @@ Public Class CL_CLIENTS
                         Dim Defaut_Paiement As Boolean = .CLIENTS_Obj_Defaut_Paiement.Checked
 
                         'Verificatin de la validité de l'abonnement 
-                        Dim liste_erreur As List(Of String) = Retourne_Details_Invalidite_Client(date_exp_nbjour, date_exp_nbheure, FORM.CLIENTS_Obj_Opt_PLV.Checked, FORM.CLIENTS_Obj_Actif.Checked, Defaut_Paiement)
+                        Dim liste_erreur As List(Of String) = Retourne_Details_Invalidite_Client(date_exp_nbjour, date_abo_nbjour, FORM.CLIENTS_Obj_Opt_PLV.Checked, FORM.CLIENTS_Obj_Actif.Checked, Defaut_Paiement)
                         If liste_erreur.Count = 0 Then
 
                             .CLIENTS_Obj_Eti_Etat_Abonnement.Text = "Abonnement Valide"

@@ -39,11 +39,11 @@ Public Class CL_Moteur
     'AFFICHERMODE
     '= 0 : CLIENTS
     '= 1 : BONS
-    Public Sub Afficher_Mode(SCLIENT As Integer)
+    Public Sub Afficher_Mode(index_mode As Integer)
 
         ' Values outside 0–3 leave Mode_Selection unchanged but still hide every frame and reset
         ' every button.
-        Select Case SCLIENT
+        Select Case index_mode
             Case 0 : Mode_Selection = ENUM_Mode.Clients
             Case 1 : Mode_Selection = ENUM_Mode.Bons
             Case 2 : Mode_Selection = ENUM_Mode.Historique
@@ -51,18 +51,18 @@ Public Class CL_Moteur
         End Select
 
         ' Only the selected view is visible, and its button turns gray with white text.
-        CLIENTS.FORM.Obj_Cadre_Clients.Visible = If(SCLIENT = 0, True, False)
-        FORM_MAIN.Obj_Bt_Select_Clients.BackColor = IIf(SCLIENT = 0, Color.Gray, Color.Transparent)
-        FORM_MAIN.Obj_Bt_Select_Clients.ForeColor = IIf(SCLIENT = 0, Color.White, Color.Black)
-        BONS.FORM.Obj_Cadre_Bons.Visible = If(SCLIENT = 1, True, False)
-        FORM_MAIN.Obj_Bt_Select_Bons.BackColor = IIf(SCLIENT = 1, Color.Gray, Color.Transparent)
-        FORM_MAIN.Obj_Bt_Select_Bons.ForeColor = IIf(SCLIENT = 1, Color.White, Color.Black)
-        HISTORIQUE.Obj_Cadre_Historique.Visible = If(SCLIENT = 2, True, False)
-        FORM_MAIN.Obj_Bt_Select_Historique.BackColor = IIf(SCLIENT = 2, Color.Gray, Color.Transparent)
-        FORM_MAIN.Obj_Bt_Select_Historique.ForeColor = IIf(SCLIENT = 2, Color.White, Color.Black)
-        CORPS.FORM.Obj_Cadre_Corps.Visible = If(SCLIENT = 3, True, False)
-        FORM_MAIN.Obj_Bt_Select_Corps.BackColor = IIf(SCLIENT = 3, Color.Gray, Color.Transparent)
-        FORM_MAIN.Obj_Bt_Select_Corps.ForeColor = IIf(SCLIENT = 3, Color.White, Color.Black)
+        CLIENTS.FORM.Obj_Cadre_Clients.Visible = If(index_mode = 0, True, False)
+        FORM_MAIN.Obj_Bt_Select_Clients.BackColor = IIf(index_mode = 0, Color.Gray, Color.Transparent)
+        FORM_MAIN.Obj_Bt_Select_Clients.ForeColor = IIf(index_mode = 0, Color.White, Color.Black)
+        BONS.FORM.Obj_Cadre_Bons.Visible = If(index_mode = 1, True, False)
+        FORM_MAIN.Obj_Bt_Select_Bons.BackColor = IIf(index_mode = 1, Color.Gray, Color.Transparent)
+        FORM_MAIN.Obj_Bt_Select_Bons.ForeColor = IIf(index_mode = 1, Color.White, Color.Black)
+        HISTORIQUE.Obj_Cadre_Historique.Visible = If(index_mode = 2, True, False)
+        FORM_MAIN.Obj_Bt_Select_Historique.BackColor = IIf(index_mode = 2, Color.Gray, Color.Transparent)
+        FORM_MAIN.Obj_Bt_Select_Historique.ForeColor = IIf(index_mode = 2, Color.White, Color.Black)
+        CORPS.FORM.Obj_Cadre_Corps.Visible = If(index_mode = 3, True, False)
+        FORM_MAIN.Obj_Bt_Select_Corps.BackColor = IIf(index_mode = 3, Color.Gray, Color.Transparent)
+        FORM_MAIN.Obj_Bt_Select_Corps.ForeColor = IIf(index_mode = 3, Color.White, Color.Black)
 
     End Sub
 
@@ -83,12 +83,12 @@ Public Class CL_Moteur
         _CL_LOGS.ADD_LOG(txt)
 
         FORM_MAIN.Obj_Menu.Enabled = False
-        ' s records the visible view. When a second call arrives while everything is already
-        ' hidden, s keeps the earlier view.
-        If CLIENTS.FORM.Obj_Cadre_Clients.Visible Then s = 0
-        If BONS.FORM.Obj_Cadre_Bons.Visible Then s = 1
-        If HISTORIQUE.Obj_Cadre_Historique.Visible Then s = 2
-        If CORPS.FORM.Obj_Cadre_Corps.Visible Then s = 3
+        ' vue_sauvegardee records the visible view. When a second call arrives while everything
+        ' is already hidden, it keeps the earlier view.
+        If CLIENTS.FORM.Obj_Cadre_Clients.Visible Then vue_sauvegardee = 0
+        If BONS.FORM.Obj_Cadre_Bons.Visible Then vue_sauvegardee = 1
+        If HISTORIQUE.Obj_Cadre_Historique.Visible Then vue_sauvegardee = 2
+        If CORPS.FORM.Obj_Cadre_Corps.Visible Then vue_sauvegardee = 3
 
         CLIENTS.FORM.Obj_Cadre_Clients.Visible = False
         BONS.FORM.Obj_Cadre_Bons.Visible = False
@@ -109,13 +109,13 @@ Public Class CL_Moteur
         _CL_LOGS.ADD_LOG(txt)
 
         FORM_MAIN.Obj_Menu.Enabled = True
-        ' Restores the view that Montrer_Chargement saved in s.
-        Afficher_Mode(s)
+        ' Restores the view that Montrer_Chargement saved in vue_sauvegardee.
+        Afficher_Mode(vue_sauvegardee)
         FORM_MAIN.Obj_Panneau_Chargement.Visible = False
 
     End Sub
 
-    Public s As Integer = 0
+    Public vue_sauvegardee As Integer = 0
 
     Public Sub Afficher_Commentaires(ByRef liste As ListView, ByRef liste_commentaires As Object, afficher_log As Boolean, afficher_commentaire As Boolean)
 

@@ -207,9 +207,9 @@ Public Class Cl_Corps
 
     '*****************************************************************************************
     Function Traitement_Donnes_Fiche(ByRef client As Object) As Cl_FicheCorps
-        Dim idSoin As New Cl_FicheCorps
+        Dim fiche As New Cl_FicheCorps
 
-        With idSoin
+        With fiche
             .Id = Trim(client("id").ToString())
             .Date_Creation = Trim(client("date_creation").ToString())
             .Nom_Prenom = Trim(client("nom_prenom").ToString())
@@ -225,24 +225,24 @@ Public Class Cl_Corps
 
                 Debug.Print(client("donnees_seances"))
                 For Each seance In Split(client("donnees_seances"), "|*|")
-                    Dim test = Split(seance, "|**|")
-                    If test.Count > 0 Then
-                        Dim operateur = Trim(test(0))
+                    Dim champs = Split(seance, "|**|")
+                    If champs.Count > 0 Then
+                        Dim operateur = Trim(champs(0))
                         If Not LISTE_OPERATEURS.Contains(operateur) Then
                             LISTE_OPERATEURS.Add(operateur)
                         End If
 
-                        Dim date_creation = Trim(test(1))
-                        Dim reglages = Trim(test(2))
+                        Dim date_creation = Trim(champs(1))
+                        Dim reglages = Trim(champs(2))
                         If Not LISTE_REGLAGES.Contains(reglages) Then
                             LISTE_REGLAGES.Add(reglages)
                         End If
-                        Dim commentaire = Trim(test(3))
+                        Dim commentaire = Trim(champs(3))
 
                         ' Example: "2,150,300" gives zone 2, X 150, Y 300.
-                        Dim graph_id As Integer = Split(test(4), ",")(0)
-                        Dim graph_x As Integer = Split(test(4), ",")(1)
-                        Dim graph_y As Integer = Split(test(4), ",")(2)
+                        Dim graph_id As Integer = Split(champs(4), ",")(0)
+                        Dim graph_x As Integer = Split(champs(4), ",")(1)
+                        Dim graph_y As Integer = Split(champs(4), ",")(2)
 
                         Dim zones As New Cl_FicheCorps.Zones With {
                             .Zone_Id = graph_id,
@@ -276,17 +276,17 @@ Public Class Cl_Corps
                 Debug.Print(client("donnees_produits"))
 
                 For Each produit In Split(client("donnees_produits"), "|*|")
-                    Dim test = Split(produit, "|**|")
-                    If test.Count > 0 Then
-                        Dim id_produit As String = Trim(test(0))
-                        Dim nom_produit As String = Trim(test(1))
+                    Dim champs = Split(produit, "|**|")
+                    If champs.Count > 0 Then
+                        Dim id_produit As String = Trim(champs(0))
+                        Dim nom_produit As String = Trim(champs(1))
                         If Not LISTE_PRODUITS.Contains(nom_produit) Then
                             LISTE_PRODUITS.Add(nom_produit)
                         End If
-                        Dim vendu As String = Trim(test(2))
-                        Dim date_creation As String = Trim(test(3))
+                        Dim vendu As String = Trim(champs(2))
+                        Dim date_creation As String = Trim(champs(3))
 
-                        Dim operateur = Trim(test(4))
+                        Dim operateur = Trim(champs(4))
                         If Not LISTE_OPERATEURS.Contains(operateur) Then
                             LISTE_OPERATEURS.Add(operateur)
                         End If
@@ -306,7 +306,7 @@ Public Class Cl_Corps
 
         End With
 
-        Return idSoin
+        Return fiche
     End Function
 
     Sub Recuperer_Liste_Des_Fiches_Corps()
@@ -327,10 +327,10 @@ Public Class Cl_Corps
             If Not result("CORPS_FICHE") Is Nothing Then
 
                 For Each client In result("CORPS_FICHE")
-                    Dim graph = Traitement_Donnes_Fiche(client)
+                    Dim fiche = Traitement_Donnes_Fiche(client)
                     ' Keys are server ids. A duplicate id makes Add throw, the handler catches it,
                     ' and the list stays partly filled.
-                    LISTE_FICHES.Add(client("id"), graph)
+                    LISTE_FICHES.Add(client("id"), fiche)
                 Next
 
             End If
@@ -404,14 +404,14 @@ Public Class Cl_Corps
         Dim bmp As Bitmap = modele.Clone()
         Dim gr = Graphics.FromImage(bmp)
 
-        For Each serveur_zone In LISTE_FICHES(idSoin).SEANCES
-            If serveur_zone.Graph.Zone_Id = CInt(_obj_image.Tag) Then
+        For Each seance In LISTE_FICHES(idSoin).SEANCES
+            If seance.Graph.Zone_Id = CInt(_obj_image.Tag) Then
                 Dim couleur As Color = Color.FromArgb(128, 0, 255, 0) ' GREEN 50%  
                 Dim border As Color = Color.DarkGreen
-                Dim diametre = serveur_zone.Graph.Diametre
+                Dim diametre = seance.Graph.Diametre
                 Dim decallage As Integer = 0
 
-                If _select IsNot Nothing And serveur_zone Is _select Then
+                If _select IsNot Nothing And seance Is _select Then
                     couleur = Color.FromArgb(128, 255, 0, 0) ' RED 50%  
                     border = Color.DarkRed
                     ' The selected marker pulses. Timer * 50 Mod 7 lies in [0, 7), so the diameter
@@ -424,14 +424,14 @@ Public Class Cl_Corps
                 Dim myBrush As New SolidBrush(couleur)
                 Dim border_pen = New Pen(border, 2)
 
-                gr.FillEllipse(myBrush, serveur_zone.Graph.X + decallage, serveur_zone.Graph.Y + decallage, diametre, diametre)
-                gr.DrawEllipse(border_pen, serveur_zone.Graph.X + decallage, serveur_zone.Graph.Y + decallage, diametre, diametre)
+                gr.FillEllipse(myBrush, seance.Graph.X + decallage, seance.Graph.Y + decallage, diametre, diametre)
+                gr.DrawEllipse(border_pen, seance.Graph.X + decallage, seance.Graph.Y + decallage, diametre, diametre)
                 Dim selectFont = New Font("Arial", 48, FontStyle.Bold)
-                Dim sizes = gr.MeasureString(serveur_zone.Id.ToString, selectFont)
+                Dim sizes = gr.MeasureString(seance.Id.ToString, selectFont)
 
                 ' The number is centred in the 100-pixel square at X,Y, whatever the marker's
                 ' diameter.
-                gr.DrawString(serveur_zone.Id.ToString, selectFont, Brushes.Black, New Point(serveur_zone.Graph.X + (100 - sizes.Width) / 2, serveur_zone.Graph.Y + (100 - sizes.Height) / 2))
+                gr.DrawString(seance.Id.ToString, selectFont, Brushes.Black, New Point(seance.Graph.X + (100 - sizes.Width) / 2, seance.Graph.Y + (100 - sizes.Height) / 2))
                 myBrush.Dispose() : border_pen.Dispose() : selectFont.Dispose()
 
             End If
@@ -448,13 +448,13 @@ Public Class Cl_Corps
     End Sub
 
     Function Retourne_Seance_Associée_A_La_Zone(ByVal x As Integer, ByVal y As Integer, ByVal idImage As Integer) As Cl_FicheCorps.Cl_Seance
-        For Each serveur_zone In LISTE_FICHES(idSoin).SEANCES
-            If serveur_zone.Graph.Zone_Id = idImage Then
+        For Each seance In LISTE_FICHES(idSoin).SEANCES
+            If seance.Graph.Zone_Id = idImage Then
 
-                Dim offset As Integer = serveur_zone.Graph.Diametre / 2
-                If (x >= serveur_zone.Graph.X - offset) And (y >= serveur_zone.Graph.Y - offset) And
-                       (x <= serveur_zone.Graph.X + offset) And (y <= serveur_zone.Graph.Y + offset) Then
-                    Return serveur_zone
+                Dim offset As Integer = seance.Graph.Diametre / 2
+                If (x >= seance.Graph.X - offset) And (y >= seance.Graph.Y - offset) And
+                       (x <= seance.Graph.X + offset) And (y <= seance.Graph.Y + offset) Then
+                    Return seance
                 End If
             End If
         Next
@@ -498,7 +498,7 @@ Public Class Cl_Corps
 
         ' Any pressed button counts as True. MouseButtons.None is 0, so a plain move only redraws.
         If _e.Button Then
-            Dim partie_entier As Cl_FicheCorps.Cl_Seance = Retourne_Seance_Associée_A_La_Zone(x, y, idImage)
+            Dim seance As Cl_FicheCorps.Cl_Seance = Retourne_Seance_Associée_A_La_Zone(x, y, idImage)
 
             ' With no selection, an existing marker at this spot is opened. Otherwise a new
             ' session is created and added to the record before the dialog opens. With a
@@ -507,11 +507,11 @@ Public Class Cl_Corps
                 Dim form_ajout = New Form_Ajout_Soins(MOTEUR)
                 form_ajout.Obj_Img_Corps_Select.Tag = idImage
 
-                If partie_entier Is Nothing Then
-                    partie_entier = Initialise_Une_Nouvelle_Seance(x, y, diameter, idImage)
+                If seance Is Nothing Then
+                    seance = Initialise_Une_Nouvelle_Seance(x, y, diameter, idImage)
                 End If
 
-                form_ajout.SeanceEnQuestion = partie_entier
+                form_ajout.SeanceEnQuestion = seance
                 form_ajout.ShowDialog()
                 If form_ajout.modification Then FORM.Modification_Donnes()
                 form_ajout.Dispose()

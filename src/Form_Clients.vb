@@ -300,7 +300,7 @@ Partial Public Class Form_Clients
                                              , Me.Obj_Liste_Clients_Inactifs)
     End Sub
 
-    Private Sub CLIENTS_Obj_Liste_Chercher_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Obj_Liste_Chercher.SizeChanged
+    Private Sub CLIENTS_Obj_Liste_Chercher_SizeChanged(sender As Object, e As EventArgs) Handles Obj_Liste_Chercher.SizeChanged
         ' --- Redim
         COLONNES_REDIM.CALCUL(New COLONNE_WIDTH() {New COLONNE_WIDTH(25, True, -1) _
                                              , New COLONNE_WIDTH(100, True, -1) _
@@ -393,7 +393,7 @@ Partial Public Class Form_Clients
     ''' The comment panel is enabled only while the lowercased caption contains "modifier", which
     ''' among the captions used here means the "&amp;Modifier Client" state.
     ''' </summary>
-    Private Sub BONS_Obj_Bt_Ajouter_Modifier_TextChanged(sender As Object, e As EventArgs) Handles CLIENTS_Obj_Bt_Ajouter_Modifier.TextChanged
+    Private Sub CLIENTS_Obj_Bt_Ajouter_Modifier_TextChanged(sender As Object, e As EventArgs) Handles CLIENTS_Obj_Bt_Ajouter_Modifier.TextChanged
         Obj_Panneau_Commentaires.Enabled = CLIENTS_Obj_Bt_Ajouter_Modifier.Text.ToLower.Contains("modifier")
     End Sub
 
