@@ -482,10 +482,10 @@ Public Class CL_CLIENTS
 
 
                 Dim AbonnementValide As Boolean = False
-                ' The label is non-empty only when the flag is not "0" and TypeAbonn is the member
-                ' with value 0. A non-empty label marks the client in payment default for validity
-                ' and paints the row red below.
-                Dim defaut_paiement_label As String = IIf(_client.defaut_paiement = "0" Or TypeAbonn <> 0, "", "(DEFAUT PAIEMENT) ")
+                ' The label is non-empty only when the flag is not "0" and TypeAbonn is PLV. A
+                ' non-empty label marks the client in payment default for validity and paints the
+                ' row red below.
+                Dim defaut_paiement_label As String = IIf(_client.defaut_paiement = "0" Or TypeAbonn <> CL_CLIENT._TypeAbonn.PLV, "", "(DEFAUT PAIEMENT) ")
 
                 If IsDate(_client.date_creation) And IsDate(_client.date_expiration) Then
 

@@ -51,16 +51,16 @@ Public Class CL_Moteur
         End Select
 
         ' Only the selected view is visible, and its button turns gray with white text.
-        CLIENTS.FORM.Obj_Cadre_Clients.Visible = If(index_mode = 0, True, False)
+        CLIENTS.FORM.Obj_Cadre_Clients.Visible = index_mode = 0
         FORM_MAIN.Obj_Bt_Select_Clients.BackColor = IIf(index_mode = 0, Color.Gray, Color.Transparent)
         FORM_MAIN.Obj_Bt_Select_Clients.ForeColor = IIf(index_mode = 0, Color.White, Color.Black)
-        BONS.FORM.Obj_Cadre_Bons.Visible = If(index_mode = 1, True, False)
+        BONS.FORM.Obj_Cadre_Bons.Visible = index_mode = 1
         FORM_MAIN.Obj_Bt_Select_Bons.BackColor = IIf(index_mode = 1, Color.Gray, Color.Transparent)
         FORM_MAIN.Obj_Bt_Select_Bons.ForeColor = IIf(index_mode = 1, Color.White, Color.Black)
-        HISTORIQUE.Obj_Cadre_Historique.Visible = If(index_mode = 2, True, False)
+        HISTORIQUE.Obj_Cadre_Historique.Visible = index_mode = 2
         FORM_MAIN.Obj_Bt_Select_Historique.BackColor = IIf(index_mode = 2, Color.Gray, Color.Transparent)
         FORM_MAIN.Obj_Bt_Select_Historique.ForeColor = IIf(index_mode = 2, Color.White, Color.Black)
-        CORPS.FORM.Obj_Cadre_Corps.Visible = If(index_mode = 3, True, False)
+        CORPS.FORM.Obj_Cadre_Corps.Visible = index_mode = 3
         FORM_MAIN.Obj_Bt_Select_Corps.BackColor = IIf(index_mode = 3, Color.Gray, Color.Transparent)
         FORM_MAIN.Obj_Bt_Select_Corps.ForeColor = IIf(index_mode = 3, Color.White, Color.Black)
 

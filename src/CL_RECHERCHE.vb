@@ -19,12 +19,9 @@ Public Class CL_RECHERCHE
         If texte.Length > 0 Then
 
             Dim liste_separateurs() As String = New String() {"+", " ", ";", ","}
-            For Each element_separateur As String In liste_separateurs
-
-                Dim liste_resultat() As String = texte.Split(liste_separateurs, StringSplitOptions.RemoveEmptyEntries)
-                For Each resultat As String In liste_resultat
-                    If (Not liste_de_mots.Contains(resultat)) Then liste_de_mots.Add(resultat)
-                Next
+            Dim liste_resultat() As String = texte.Split(liste_separateurs, StringSplitOptions.RemoveEmptyEntries)
+            For Each resultat As String In liste_resultat
+                If (Not liste_de_mots.Contains(resultat)) Then liste_de_mots.Add(resultat)
             Next
         End If
 

@@ -448,6 +448,9 @@ Public Class Cl_Corps
     End Sub
 
     Function Retourne_Seance_Associée_A_La_Zone(ByVal x As Integer, ByVal y As Integer, ByVal idImage As Integer) As Cl_FicheCorps.Cl_Seance
+        ' Hit test with a square rather than a circle. x and y are marker top-left corners as
+        ' computed in Action_Image, so a hit means the click's corner is within half a diameter of
+        ' the stored corner on both axes. The first match in list order wins.
         For Each seance In LISTE_FICHES(idSoin).SEANCES
             If seance.Graph.Zone_Id = idImage Then
 
@@ -463,19 +466,11 @@ Public Class Cl_Corps
     End Function
 
     Function Initialise_Une_Nouvelle_Seance(ByVal x As Integer, ByVal y As Integer, ByVal diameter As Integer, ByVal idImage As Integer) As Cl_FicheCorps.Cl_Seance
-        ' Hit test with a square rather than a circle. x and y are marker top-left corners as
-        ' computed in Action_Image, so a hit means the click's corner is within half a diameter of
-        ' the stored corner on both axes. The first match in list order wins.
-        Dim couleur As Color = Color.FromArgb(128, 0, 255, 0)
-        Dim border As Color = Color.DarkGreen
-        Dim myBrush As New SolidBrush(couleur)
-        Dim border_pen = New Pen(border, 2)
-
         ' Ids follow the current count, so they match the 1..n numbering given on load.
         Dim new_id = LISTE_FICHES(idSoin).SEANCES.Count + 1
         Dim nouvelle_zone As New Cl_FicheCorps.Cl_Seance()
         nouvelle_zone.Id = new_id
-        nouvelle_zone.Graph = New Cl_FicheCorps.Zones With {.Zone_Id = idImage, .X = x, .Y = y, .Diametre = diameter, .Couleur = border}
+        nouvelle_zone.Graph = New Cl_FicheCorps.Zones With {.Zone_Id = idImage, .X = x, .Y = y, .Diametre = diameter, .Couleur = Color.DarkGreen}
         LISTE_FICHES(idSoin).SEANCES.Add(nouvelle_zone)
 
         Return nouvelle_zone

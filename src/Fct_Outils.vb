@@ -13,7 +13,6 @@ Module Fct_Outils
     ''' or rethrown.
     ''' </summary>
     Public Sub DEBUG_EXTRACT(ByRef method As System.Reflection.MethodBase, ex As Exception)
-        Dim parametres() As System.Reflection.ParameterInfo = method.GetParameters
         MsgBox("L'application a rencontré une erreur inattendue." & vbNewLine & vbNewLine & "Erreur Système : " & ex.Message & vbNewLine & vbNewLine & "Fonction :" & method.DeclaringType.Name & " / " & method.Name, vbCritical)
     End Sub
 

@@ -53,7 +53,7 @@ Partial Public Class Form_Bons
             ' This is written after the lookup, so it replaces whatever the label shows at that
             ' point.
             MOTEUR.BONS.FORM.BONS_Obj_Eti_Etat_Abonnement.Text = RET
-            MOTEUR.BONS.FORM.BONS_Obj_IconeGros.Image = My.Resources.Resources.icone_valide
+            MOTEUR.BONS.FORM.BONS_Obj_IconeGros.Image = My.Resources.icone_valide
         End If
 
     End Sub
