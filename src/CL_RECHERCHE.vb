@@ -42,6 +42,7 @@ Public Class CL_RECHERCHE
 
         recherche_complete = New List(Of Integer)
         recherche_partielle = New List(Of Integer)
+        Dim nb_mots_trouves As Integer = 0
 
         If liste_de_mots.Count > 0 Then
 
@@ -55,6 +56,7 @@ Public Class CL_RECHERCHE
 
             'RECHERCHE PARTIELLE
             For Each element_recherche As String In liste_de_mots
+                Dim nb_avant As Integer = recherche_partielle.Count
                 For i As Integer = 0 To (champs.Count - 1)
                     ' An index is added once per word that hits it, for Colorie. For example, words
                     ' "a" and "b" with field "ab" add index 0 twice.
@@ -62,11 +64,12 @@ Public Class CL_RECHERCHE
                         recherche_partielle.Add(i)
                     End If
                 Next
+                If recherche_partielle.Count > nb_avant Then nb_mots_trouves += 1
             Next
         End If
 
         ' The row matches when every word is found in at least one field.
-        Return liste_de_mots.All(Function(mot) champs.Any(Function(champ) champ <> "" And champ.Contains(mot)))
+        Return nb_mots_trouves = liste_de_mots.Count
 
     End Function
 
